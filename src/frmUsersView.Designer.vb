@@ -1,0 +1,273 @@
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win
+Imports Infragistics.Win.UltraWinExplorerBar
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmUsersView
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim Appearance56 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance92 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance43 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance19 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance13 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance26 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance16 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance12 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance6 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance7 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance8 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim UltraExplorerBarGroup1 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup()
+        Dim UltraExplorerBarItem1 = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem()
+        Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmUsersView))
+        Dim UltraExplorerBarItem2 = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem()
+        Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim UltraExplorerBarItem3 = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem()
+        Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim UltraExplorerBarItem4 = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem()
+        Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
+        Me.SplitContainer2 = New System.Windows.Forms.SplitContainer
+        Me.chkIsActive = New Infragistics.Win.UltraWinEditors.UltraCheckEditor
+        Me.btnSearch = New Infragistics.Win.Misc.UltraButton
+        Me.txtName = New Infragistics.Win.UltraWinEditors.UltraTextEditor
+        Me.UltraLabel1 = New Infragistics.Win.Misc.UltraLabel
+        Me.dg = New Infragistics.Win.UltraWinGrid.UltraGrid
+        Me.UltraExplorerBar1 = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.SplitContainer2.Panel1.SuspendLayout()
+        Me.SplitContainer2.Panel2.SuspendLayout()
+        Me.SplitContainer2.SuspendLayout()
+        CType(Me.chkIsActive, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtName, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.UltraExplorerBar1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer1.Name = "SplitContainer1"
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.Controls.Add(Me.SplitContainer2)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.UltraExplorerBar1)
+        Me.SplitContainer1.Size = New System.Drawing.Size(800, 600)
+        Me.SplitContainer1.SplitterDistance = 637
+        Me.SplitContainer1.TabIndex = 0
+        '
+        'SplitContainer2
+        '
+        Me.SplitContainer2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.SplitContainer2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.SplitContainer2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer2.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer2.Name = "SplitContainer2"
+        Me.SplitContainer2.Orientation = System.Windows.Forms.Orientation.Horizontal
+        '
+        'SplitContainer2.Panel1
+        '
+        Me.SplitContainer2.Panel1.Controls.Add(Me.chkIsActive)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.btnSearch)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.txtName)
+        Me.SplitContainer2.Panel1.Controls.Add(Me.UltraLabel1)
+        '
+        'SplitContainer2.Panel2
+        '
+        Me.SplitContainer2.Panel2.Controls.Add(Me.dg)
+        Me.SplitContainer2.Size = New System.Drawing.Size(637, 600)
+        Me.SplitContainer2.SplitterDistance = 71
+        Me.SplitContainer2.TabIndex = 0
+        '
+        'chkIsActive
+        '
+        Me.chkIsActive.Checked = True
+        Me.chkIsActive.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkIsActive.Location = New System.Drawing.Point(267, 22)
+        Me.chkIsActive.Name = "chkIsActive"
+        Me.chkIsActive.Size = New System.Drawing.Size(120, 20)
+        Me.chkIsActive.TabIndex = 3
+        Me.chkIsActive.Text = "Is Active"
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right)
+        Me.btnSearch.Location = New System.Drawing.Point(530, 11)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(100, 40)
+        Me.btnSearch.TabIndex = 2
+        Me.btnSearch.Text = "Search"
+        '
+        'txtName
+        '
+        Me.txtName.Location = New System.Drawing.Point(81, 21)
+        Me.txtName.Name = "txtName"
+        Me.txtName.Size = New System.Drawing.Size(180, 21)
+        Me.txtName.TabIndex = 1
+        '
+        'UltraLabel1
+        '
+        Me.UltraLabel1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.UltraLabel1.Location = New System.Drawing.Point(10, 22)
+        Me.UltraLabel1.Name = "UltraLabel1"
+        Me.UltraLabel1.Size = New System.Drawing.Size(65, 19)
+        Me.UltraLabel1.TabIndex = 0
+        Me.UltraLabel1.Text = "Name :"
+        '
+        'dg
+        '
+        Appearance56.BackColor = System.Drawing.SystemColors.Window
+        Appearance56.BorderColor = System.Drawing.SystemColors.InactiveCaption
+        Me.dg.DisplayLayout.Appearance = Appearance56
+        Me.dg.DisplayLayout.BorderStyle = Infragistics.Win.UIElementBorderStyle.Solid
+        Me.dg.DisplayLayout.CaptionVisible = Infragistics.Win.DefaultableBoolean.[False]
+        Appearance92.BackColor = System.Drawing.SystemColors.ActiveBorder
+        Appearance92.BackColor2 = System.Drawing.SystemColors.ControlDark
+        Appearance92.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance92.BorderColor = System.Drawing.SystemColors.Window
+        Me.dg.DisplayLayout.GroupByBox.Appearance = Appearance92
+        Appearance4.ForeColor = System.Drawing.SystemColors.GrayText
+        Me.dg.DisplayLayout.GroupByBox.BandLabelAppearance = Appearance4
+        Me.dg.DisplayLayout.GroupByBox.BorderStyle = Infragistics.Win.UIElementBorderStyle.Solid
+        Appearance43.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Appearance43.BackColor2 = System.Drawing.SystemColors.Control
+        Appearance43.BackGradientStyle = Infragistics.Win.GradientStyle.Horizontal
+        Appearance43.ForeColor = System.Drawing.SystemColors.GrayText
+        Me.dg.DisplayLayout.GroupByBox.PromptAppearance = Appearance43
+        Me.dg.DisplayLayout.MaxColScrollRegions = 1
+        Me.dg.DisplayLayout.MaxRowScrollRegions = 1
+        Appearance19.BackColor = System.Drawing.SystemColors.Window
+        Appearance19.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.dg.DisplayLayout.Override.ActiveCellAppearance = Appearance19
+        Appearance13.BackColor = System.Drawing.SystemColors.Highlight
+        Appearance13.ForeColor = System.Drawing.SystemColors.HighlightText
+        Me.dg.DisplayLayout.Override.ActiveRowAppearance = Appearance13
+        Me.dg.DisplayLayout.Override.BorderStyleCell = Infragistics.Win.UIElementBorderStyle.Dotted
+        Me.dg.DisplayLayout.Override.BorderStyleRow = Infragistics.Win.UIElementBorderStyle.Dotted
+        Appearance26.BackColor = System.Drawing.SystemColors.Window
+        Me.dg.DisplayLayout.Override.CardAreaAppearance = Appearance26
+        Appearance16.BorderColor = System.Drawing.Color.Silver
+        Appearance16.TextTrimming = Infragistics.Win.TextTrimming.EllipsisCharacter
+        Me.dg.DisplayLayout.Override.CellAppearance = Appearance16
+        Me.dg.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.EditAndSelectText
+        Me.dg.DisplayLayout.Override.CellPadding = 0
+        Appearance12.BackColor = System.Drawing.SystemColors.Control
+        Appearance12.BackColor2 = System.Drawing.SystemColors.ControlDark
+        Appearance12.BackGradientAlignment = Infragistics.Win.GradientAlignment.Element
+        Appearance12.BackGradientStyle = Infragistics.Win.GradientStyle.Horizontal
+        Appearance12.BorderColor = System.Drawing.SystemColors.Window
+        Me.dg.DisplayLayout.Override.GroupByRowAppearance = Appearance12
+        Appearance6.TextHAlignAsString = "Left"
+        Me.dg.DisplayLayout.Override.HeaderAppearance = Appearance6
+        Me.dg.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortMulti
+        Me.dg.DisplayLayout.Override.HeaderStyle = Infragistics.Win.HeaderStyle.WindowsXPCommand
+        Appearance7.BackColor = System.Drawing.SystemColors.Window
+        Appearance7.BorderColor = System.Drawing.Color.Silver
+        Me.dg.DisplayLayout.Override.RowAppearance = Appearance7
+        Me.dg.DisplayLayout.Override.RowSelectors = Infragistics.Win.DefaultableBoolean.[True]
+        Appearance8.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.dg.DisplayLayout.Override.TemplateAddRowAppearance = Appearance8
+        Me.dg.DisplayLayout.ScrollBounds = Infragistics.Win.UltraWinGrid.ScrollBounds.ScrollToFill
+        Me.dg.DisplayLayout.ScrollStyle = Infragistics.Win.UltraWinGrid.ScrollStyle.Immediate
+        Me.dg.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy
+        Me.dg.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dg.Location = New System.Drawing.Point(0, 0)
+        Me.dg.Name = "dg"
+        Me.dg.Size = New System.Drawing.Size(633, 521)
+        Me.dg.TabIndex = 0
+        Me.dg.Text = "UltraGrid1"
+        '
+        'UltraExplorerBar1
+        '
+        Me.UltraExplorerBar1.Dock = System.Windows.Forms.DockStyle.Fill
+        UltraExplorerBarItem1.Key = "Add"
+        Appearance1.Image = CType(resources.GetObject("Appearance1.Image"), Object)
+        UltraExplorerBarItem1.Settings.AppearancesLarge.Appearance = Appearance1
+        UltraExplorerBarItem1.Text = "Add"
+        UltraExplorerBarItem2.Key = "Edit"
+        Appearance2.Image = CType(resources.GetObject("Appearance2.Image"), Object)
+        UltraExplorerBarItem2.Settings.AppearancesLarge.Appearance = Appearance2
+        UltraExplorerBarItem2.Text = "Edit"
+        UltraExplorerBarItem3.Key = "Restrict"
+        Appearance3.Image = CType(resources.GetObject("Appearance3.Image"), Object)
+        UltraExplorerBarItem3.Settings.AppearancesLarge.Appearance = Appearance3
+        UltraExplorerBarItem3.Text = "Restrict"
+        UltraExplorerBarItem4.Key = "Print"
+        Appearance5.Image = CType(resources.GetObject("Appearance4.Image"), Object)
+        UltraExplorerBarItem4.Settings.AppearancesLarge.Appearance = Appearance5
+        UltraExplorerBarItem4.Text = "Print"
+        UltraExplorerBarGroup1.Items.AddRange(New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem() {UltraExplorerBarItem1, UltraExplorerBarItem2, UltraExplorerBarItem3, UltraExplorerBarItem4})
+        UltraExplorerBarGroup1.Key = "User"
+        UltraExplorerBarGroup1.Text = "User"
+        Me.UltraExplorerBar1.Groups.AddRange(New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup() {UltraExplorerBarGroup1})
+        Me.UltraExplorerBar1.GroupSettings.Style = CType(4, Infragistics.Win.UltraWinExplorerBar.GroupStyle)
+        Me.UltraExplorerBar1.ImageSizeLarge = New System.Drawing.Size(64, 64)
+        Me.UltraExplorerBar1.Location = New System.Drawing.Point(0, 0)
+        Me.UltraExplorerBar1.Name = "UltraExplorerBar1"
+        Me.UltraExplorerBar1.Size = New System.Drawing.Size(155, 596)
+        Me.UltraExplorerBar1.Style = CType(1, Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarStyle)
+        Me.UltraExplorerBar1.TabIndex = 0
+        '
+        'frmUsersView
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmUsersView"
+        Me.Text = "frmUsersView"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        Me.SplitContainer1.ResumeLayout(False)
+        Me.SplitContainer2.Panel1.ResumeLayout(False)
+        Me.SplitContainer2.Panel1.PerformLayout()
+        Me.SplitContainer2.Panel2.ResumeLayout(False)
+        Me.SplitContainer2.ResumeLayout(False)
+        CType(Me.chkIsActive, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtName, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.UltraExplorerBar1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents UltraExplorerBar1 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents dg As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents txtName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraLabel1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnSearch As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents chkIsActive As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+End Class
