@@ -1,4 +1,5 @@
 Imports System.Configuration
+Imports System.Reflection
 
 ''' <summary>
 ''' Reads and writes the appSettings of the program's own .config file.
@@ -27,5 +28,9 @@ Public Class clsAppConfigSettings
         End If
         config.Save(ConfigurationSaveMode.Modified)
         ConfigurationManager.RefreshSection("appSettings")
+        ' Mono's RefreshSection keeps the configuration it has loaded, so that copy is dropped and
+        ' the file is read again on the next access.
+        Dim configSystem As Object = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)?.GetValue(Nothing)
+        configSystem?.GetType().GetField("cfg", BindingFlags.NonPublic Or BindingFlags.Instance)?.SetValue(configSystem, Nothing)
     End Sub
 End Class

@@ -61,7 +61,7 @@ Public Class frmImportDatabaseConnection
             Threading.Thread.Sleep(2000)
             list = srv.ListAvailableSQLServers()
             Threading.Thread.Sleep(2000)
-            For i = 1 To list.Count - 1
+            For i = 1 To list.Count
                 ' If reading a name fails, the listing stops, and the names added so far are kept.
                 Try
                     cmbServerNames.Items.Add(list.Item(i).ToString)
@@ -254,7 +254,7 @@ Public Class frmImportDatabaseConnection
             srv = New SQLDMO.Application
             list = srv.ListAvailableSQLServers()
             Threading.Thread.Sleep(5000)
-            For i = 1 To list.Count - 1
+            For i = 1 To list.Count
                 Try
                     cmbServerNames.Items.Add(list.Item(i).ToString)
                     Application.DoEvents()

@@ -54,7 +54,9 @@ Module mdlStartUp
         InsertProgramRequiredLookupData()
         OnSiteCheckAndUpdate()
 
-        If New frmLogin().ShowDialog() = DialogResult.OK Then
+        If args.Length > 0 AndAlso args(0).ToLower = "terminal" Then
+            Application.Run(New frmUserInterface)
+        ElseIf New frmLogin().ShowDialog() = DialogResult.OK Then
             Application.Run(New frmMain)
         End If
     End Sub
