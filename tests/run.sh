@@ -7,7 +7,7 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 if [ "${1:-}" != "--inside" ]; then
     dotnet build tests/BririBex.Tests/BririBex.Tests.vbproj -nologo -v q
-    stubs/sqlserver/start.sh build
+    dotnet build stubs/sqlserver/SqlServerStandIn.vbproj -c Release -nologo -v q
     exec unshare -n "$0" --inside "$@"
 fi
 shift

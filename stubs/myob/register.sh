@@ -9,14 +9,15 @@
 # program). The folder is $MYOB_ODBC_DIR, by default stubs/myob/.odbc.
 #
 # Usage (bash):
-#   source stubs/myob/register.sh                  registers and exports ODBCSYSINI
+#   source stubs/myob/register.sh                  registers and exports ODBCSYSINI (options
+#                                                  are not read when sourced: bash would hand
+#                                                  over the calling script's own arguments)
 #   export ODBCSYSINI=$(stubs/myob/register.sh)    registers and prints the folder
 #   stubs/myob/register.sh --create FILE           also makes the company file FILE from
 #                                                  schema.sql (an existing FILE is kept)
 #   stubs/myob/register.sh --system                also registers MYOAU1001 in the system
 #                                                  odbcinst.ini (root only), so no ODBCSYSINI
 #                                                  is needed
-# Options can be combined; they also work with "source".
 
 _myob_register() {
     local here dir lib arch create="" system="" f
@@ -80,7 +81,7 @@ EOF
 
 if [ "${BASH_SOURCE[0]}" != "$0" ]; then
     # Sourced: export the folder for the program started from this shell.
-    if _myob_register "$@"; then
+    if _myob_register; then
         export ODBCSYSINI="$_myob_dir"
     fi
     unset _myob_dir

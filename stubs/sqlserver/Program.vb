@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (development and testing only, not SQL Server).
 ' Program.vb: listens for TDS on 127.0.0.1 (port 1433 unless told otherwise) and answers SQL Browser
 ' requests on 127.0.0.1 UDP 1434 for its instance name (CYROFEN unless told otherwise).
-'   SqlServerStandIn [--port N] [--data DIR] [--instance NAME]
+'   SqlServerStandIn [--port N] [--data DIR] [--instance NAME]      (SQLSTANDIN_TRACE=1 logs statements)
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -9,60 +9,66 @@ Imports System.Text
 Imports System.Threading
 
 Module Program
-    Private Instance As String = "CYROFEN"
-    Private Port As Integer = 1433
+  Private Instance As String = "CYROFEN"
+  Private Port As Integer = 1433
+  Private ReadOnly Tracing As Boolean = Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") = "1"
 
-    Sub Main(args As String())
-        Dim data = "data"
-        For i = 0 To args.Length - 1
-            Dim value = If(i + 1 < args.Length, args(i + 1), "")
-            Select Case args(i)
-                Case "--port" : Port = Integer.Parse(value) : i += 1
-                Case "--data" : data = value : i += 1
-                Case "--instance" : Instance = value : i += 1
-                Case Else
-                    Console.Error.WriteLine("usage: SqlServerStandIn [--port N] [--data DIR] [--instance NAME]")
-                    Environment.Exit(2)
-            End Select
-        Next
-        Store.Init(Path.GetFullPath(data))
-        TdsWriter.ServerName = Environment.MachineName.ToUpperInvariant() & "\" & Instance
-        Dim listener As New TcpListener(IPAddress.Loopback, Port)
-        listener.Start()
-        Dim browser As New Thread(AddressOf Browse) With {.IsBackground = True}
-        browser.Start()
-        Console.WriteLine($"SQL Server stand-in: 127.0.0.1:{Port}, instance {Instance}, databases in {Store.DataDir}")
-        Do
-            Dim client = listener.AcceptTcpClient()
-            client.NoDelay = True
-            Dim t As New Thread(AddressOf New TdsSession(client).Run) With {.IsBackground = True}
-            t.Start()
-        Loop
-    End Sub
+  ' With SQLSTANDIN_TRACE=1 each statement as SQLite gets it, and each attention, goes to the output.
+  Public Sub Trace(text As String)
+    If Tracing Then Console.WriteLine(DateTime.Now.ToString("HH:mm:ss.fff ") & text)
+  End Sub
 
-    ' SQL Browser: CLNT_UCAST_INST (0x04 + instance name) for this instance, and the list-instances
-    ' requests CLNT_BCAST_EX (0x02) and CLNT_UCAST_EX (0x03), are answered with SVR_RESP (0x05).
-    Private Sub Browse()
-        Dim udp As UdpClient
-        Try
-            udp = New UdpClient(New IPEndPoint(IPAddress.Loopback, 1434))
-        Catch ex As SocketException
-            Console.WriteLine("SQL Browser stand-in not started (127.0.0.1 UDP 1434): " & ex.Message)
-            Return
-        End Try
-        Do
-            Try
-                Dim from As New IPEndPoint(IPAddress.Any, 0)
-                Dim req = udp.Receive(from)
-                If req.Length = 0 Then Continue Do
-                Dim ok = req(0) = 2 OrElse req(0) = 3
-                If req(0) = 4 Then ok = Encoding.ASCII.GetString(req, 1, req.Length - 1).TrimEnd(ChrW(0)).Equals(Instance, StringComparison.OrdinalIgnoreCase)
-                If Not ok Then Continue Do
-                Dim body = Encoding.ASCII.GetBytes($"ServerName;{Environment.MachineName.ToUpperInvariant()};InstanceName;{Instance};IsClustered;No;Version;15.0.2000.5;tcp;{Port};;")
-                Dim resp = New Byte() {5, CByte(body.Length And &HFF), CByte(body.Length >> 8)}.Concat(body).ToArray()
-                udp.Send(resp, resp.Length, from)
-            Catch ex As SocketException
-            End Try
-        Loop
-    End Sub
+  Sub Main(args As String())
+    Dim data = "data"
+    For i = 0 To args.Length - 1
+      Dim value = If(i + 1 < args.Length, args(i + 1), "")
+      Select Case args(i)
+        Case "--port" : Port = Integer.Parse(value) : i += 1
+        Case "--data" : data = value : i += 1
+        Case "--instance" : Instance = value : i += 1
+        Case Else
+          Console.Error.WriteLine("usage: SqlServerStandIn [--port N] [--data DIR] [--instance NAME]")
+          Environment.Exit(2)
+      End Select
+    Next
+    Store.Init(Path.GetFullPath(data))
+    TdsWriter.ServerName = Environment.MachineName.ToUpperInvariant() & "\" & Instance
+    Dim listener As New TcpListener(IPAddress.Loopback, Port)
+    listener.Start()
+    Dim browser As New Thread(AddressOf Browse) With {.IsBackground = True}
+    browser.Start()
+    Console.WriteLine($"SQL Server stand-in: 127.0.0.1:{Port}, instance {Instance}, databases in {Store.DataDir}")
+    Do
+      Dim client = listener.AcceptTcpClient()
+      client.NoDelay = True
+      Dim t As New Thread(AddressOf New TdsSession(client).Run) With {.IsBackground = True}
+      t.Start()
+    Loop
+  End Sub
+
+  ' SQL Browser: CLNT_UCAST_INST (0x04 + instance name) for this instance, and the list-instances
+  ' requests CLNT_BCAST_EX (0x02) and CLNT_UCAST_EX (0x03), are answered with SVR_RESP (0x05).
+  Private Sub Browse()
+    Dim udp As UdpClient
+    Try
+      udp = New UdpClient(New IPEndPoint(IPAddress.Loopback, 1434))
+    Catch ex As SocketException
+      Console.WriteLine("SQL Browser stand-in not started (127.0.0.1 UDP 1434): " & ex.Message)
+      Return
+    End Try
+    Do
+      Try
+        Dim from As New IPEndPoint(IPAddress.Any, 0)
+        Dim req = udp.Receive(from)
+        If req.Length = 0 Then Continue Do
+        Dim ok = req(0) = 2 OrElse req(0) = 3
+        If req(0) = 4 Then ok = Encoding.ASCII.GetString(req, 1, req.Length - 1).TrimEnd(ChrW(0)).Equals(Instance, IC)
+        If Not ok Then Continue Do
+        Dim body = Encoding.ASCII.GetBytes($"ServerName;{Environment.MachineName.ToUpperInvariant()};InstanceName;{Instance};IsClustered;No;Version;15.0.2000.5;tcp;{Port};;")
+        Dim resp = New Byte() {5, CByte(body.Length And &HFF), CByte(body.Length >> 8)}.Concat(body).ToArray()
+        udp.Send(resp, resp.Length, from)
+      Catch ex As SocketException
+      End Try
+    Loop
+  End Sub
 End Module
