@@ -15,7 +15,7 @@ shift
 ip link set lo up
 trap 'stubs/sqlserver/start.sh stop' EXIT
 stubs/sqlserver/start.sh "$PWD/stubs/sqlserver/data"
-source stubs/myob/register.sh
+export ODBCSYSINI="$(stubs/myob/register.sh)"
 export LANG=en_AU.UTF-8 MONO_IOMAP=all
 cd src/bin/Debug/net48
 mono BririBex.exe "$@"

@@ -28,7 +28,7 @@ Public Class frmImportMYOBUsersView
 
         ds = objMYOB.GetMYOBDataset(EmployeesSQL, strError)
         If ds Is Nothing Then
-            lblStatus.Text = "Could not read the employees from MYOB: " & strError
+            lblStatus.Text = "Could not read the employees from MYOB: " & strError & " " & frmMYOBSendToView.CheckSettings
             Return
         End If
 

@@ -20,6 +20,8 @@ Public Class frmMYOBSendToView
         "WHERE (tTimeSheet.TimeSheetIsSentToMYOB = 0) AND (tTimeSheet.TimeSheetEndTime IS NOT NULL) " & _
         "ORDER BY tTimeSheet.TimeSheetStartTime, xContacts.ContactLastName, xContacts.ContactFirstName, tTimeSheet.TimeSheetID"
 
+    Friend Const CheckSettings As String = "Check the MYOB company file (MYOBDatabase in Configuration)."
+
     Private Shared ReadOnly MinuteColumns As String() = {"Normal", "OneHalf", "Two", "Sick", "Annual"}
 
     Private Function GetPending() As DataSet
@@ -128,7 +130,9 @@ Public Class frmMYOBSendToView
         Else
             ' strError holds "No Error with Connect" when the connection worked but the lines didn't.
             If String.IsNullOrEmpty(strError) OrElse strError.StartsWith("No Error") Then
-                strError = "Check the MYOB company file (MYOBDatabase in Configuration)."
+                strError = CheckSettings
+            Else
+                strError &= vbCrLf & CheckSettings
             End If
             MessageBox.Show(intLeft & " of " & lstIDs.Count & " time sheet(s) were not sent to MYOB." & vbCrLf & strError, _
                             "Send To MYOB", MessageBoxButtons.OK, MessageBoxIcon.Error)

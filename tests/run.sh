@@ -15,8 +15,8 @@ ip link set lo up
 data=$(mktemp -d)
 trap 'stubs/sqlserver/start.sh stop; rm -rf "$data"' EXIT
 stubs/sqlserver/start.sh "$data"
-source stubs/myob/register.sh
+export ODBCSYSINI="$(stubs/myob/register.sh)"
 export LANG=en_AU.UTF-8 MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
-    tests/BririBex.Tests/bin/Debug/net48/BririBex.Tests.dll --noresult "$@"
+    tests/BririBex.Tests/bin/Debug/net48/BririBex.Tests.dll --noresult --timeout=120000 "$@"

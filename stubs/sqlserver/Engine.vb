@@ -1,5 +1,5 @@
 ' Stand-in for SQL Server (development and testing only, not SQL Server).
-' Engine.vb: the databases (one SQLite file each) and the running of one session's statements.
+' Engine.vb: the databases (one SQLite file each) and the running of one client's statements.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -83,14 +83,6 @@ Public Module Store
     End SyncLock
   End Sub
 
-  Public Sub Drop(db As String)
-    Dim n = Find(db)
-    If n Is Nothing OrElse n = "master" Then Throw New SqlError(3701, $"Cannot drop the database '{db}', because it does not exist or you do not have permission.")
-    For Each suffix In {"", "-journal", "-wal", "-shm"}
-      File.Delete(Path.Combine(DataDir, n & ".db" & suffix))
-    Next
-  End Sub
-
   ' One lock per database file: its statements run one at a time.
   Public Function LockOf(db As String) As SemaphoreSlim
     SyncLock Locks
@@ -126,7 +118,7 @@ Public Module Store
 End Module
 
 ' One client connection: its database, its SQLite connection and its SET NOCOUNT.
-Public Class SqlSession
+Public Class SqlRunner
   Public Db As String
   Private ReadOnly LoginDb As String
   Private NoCount As Boolean
@@ -189,9 +181,6 @@ Public Class SqlSession
     If k0 = "CREATE" AndAlso k1 = "DATABASE" Then   ' the ON / LOG ON file clauses are ignored
       If st.Count > 3 AndAlso Not st(3).Kw("ON", "LOG", "COLLATE", "WITH") Then Throw New SqlError(102, $"Incorrect syntax near '{st(3).Text}'.")
       Store.Create(Arg(st, 2))
-    ElseIf k0 = "DROP" AndAlso k1 = "DATABASE" Then
-      If Arg(st, 2).Equals(Db, IC) Then Throw New SqlError(3702, $"Cannot drop database ""{Db}"" because it is currently in use.")
-      Store.Drop(Arg(st, 2))
     ElseIf k0 = "USE" Then
       Dim n = Store.Find(Arg(st, 1))
       If n Is Nothing Then Throw New SqlError(911, $"Database '{Arg(st, 1)}' does not exist. Make sure that the name is entered correctly.")
@@ -260,7 +249,7 @@ Public Class SqlSession
     If TypeOf v Is DateTime Then Return CDate(v).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
     If TypeOf v Is String Then Return NormDate(CStr(v), If(c.DateParams.Contains(p.Name), 0, 2), False)
     If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
-    Return If(TypeOf v Is Guid, v.ToString().ToUpperInvariant(), v)
+    Return v
   End Function
 
   ' Microsoft.Data.Sqlite reports INTEGER, REAL, TEXT and BLOB both for columns declared so and for

@@ -26,9 +26,6 @@ Module Program
         Case "--port" : Port = Integer.Parse(value) : i += 1
         Case "--data" : data = value : i += 1
         Case "--instance" : Instance = value : i += 1
-        Case Else
-          Console.Error.WriteLine("usage: SqlServerStandIn [--port N] [--data DIR] [--instance NAME]")
-          Environment.Exit(2)
       End Select
     Next
     Store.Init(Path.GetFullPath(data))
@@ -41,7 +38,7 @@ Module Program
     Do
       Dim client = listener.AcceptTcpClient()
       client.NoDelay = True
-      Dim t As New Thread(AddressOf New TdsSession(client).Run) With {.IsBackground = True}
+      Dim t As New Thread(AddressOf New TdsClient(client).Run) With {.IsBackground = True}
       t.Start()
     Loop
   End Sub

@@ -123,7 +123,6 @@ Public Module TSql
         r.Add(New Tok(TK.Param, s.Substring(i, j - i)))
       ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso Char.IsDigit(nx)) Then
         j = Skip(s, i, Function(ch) Char.IsDigit(ch) OrElse ch = "."c)
-        If j + 1 < n AndAlso "eE".Contains(s(j)) AndAlso (Char.IsDigit(s(j + 1)) OrElse "+-".Contains(s(j + 1))) Then j = Skip(s, j + 2, AddressOf Char.IsDigit)
         r.Add(New Tok(TK.Num, s.Substring(i, j - i)))
       ElseIf "(),;".Contains(c) Then
         r.Add(New Tok(CType(TK.LP + "(),;".IndexOf(c), TK), c))
@@ -202,9 +201,6 @@ Public Module TSql
   Public Function Translate(st As List(Of Tok), c As Ctx) As String
     Dim t As New List(Of Tok)(st)
     If t.Count > 2 AndAlso t(0).Kw("CREATE") AndAlso t(1).Kw("TABLE") Then t = CreateTable(t)
-    If t.Count > 4 AndAlso t(0).Kw("ALTER") AndAlso t(1).Kw("TABLE") AndAlso t(3).Kw("ADD") AndAlso Not t(4).Kw("CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK") Then
-      t = t.Take(4).Concat(ColumnDef(t.Skip(4).ToList(), False)).ToList()
-    End If
     Hints(t)
     Names(t, c)
     Funcs(t, c)
@@ -227,7 +223,7 @@ Public Module TSql
     For n = 0 To items.Count - 1
       If items(n)(0).Kw("CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK", "INDEX") Then Continue For
       If items(n).Any(Function(x) x.Kw("IDENTITY")) Then ident = items(n)(0).Bare()
-      items(n) = ColumnDef(items(n), True)
+      items(n) = ColumnDef(items(n))
     Next
     items.RemoveAll(Function(i) i(0).Kw("INDEX") OrElse (ident IsNot Nothing AndAlso IsPkOn(i, ident)))
     Dim r = t.Take(lp + 1).ToList()
@@ -249,7 +245,7 @@ Public Module TSql
 
   ' The declared types are kept (Microsoft.Data.Sqlite reports them for result columns), except
   ' that binary types become varbinary, (max) goes and text types get COLLATE NOCASE.
-  Private Function ColumnDef(it As List(Of Tok), allowIdentity As Boolean) As List(Of Tok)
+  Private Function ColumnDef(it As List(Of Tok)) As List(Of Tok)
     If it.Count < 2 OrElse it(1).Kind <> TK.Word Then Return it
     Dim r As New List(Of Tok) From {it(0)}, ty = it(1).Bare().ToLowerInvariant(), k = 2, args = ""
     If k < it.Count AndAlso it(k).Kind = TK.LP Then
@@ -261,7 +257,7 @@ Public Module TSql
                  Dim at = rest.FindIndex(Function(x) x.Kw(w))
                  If at >= 0 Then rest.RemoveRange(at, If(at + 1 < rest.Count AndAlso rest(at + 1).Kind = TK.LP, Match(rest, at + 1) - at + 1, Math.Min(n, rest.Count - at)))
                End Sub
-    If idn >= 0 AndAlso allowIdentity Then
+    If idn >= 0 Then
       drop("IDENTITY", 1)
       drop("PRIMARY", 2)
       r.AddRange({W("integer"), W("PRIMARY"), W("KEY"), W("AUTOINCREMENT")})
@@ -310,14 +306,14 @@ Public Module TSql
           t(k) = W("(" & q & ")")
           If k + 1 >= t.Count OrElse t(k + 1).Kind <> TK.Word OrElse t(k + 1).Kw(AliasStop) Then t.Insert(k + 1, W(p.Last()))
         ElseIf d >= 0 AndAlso d < p.Count - 1 Then
-          t(k) = W(String.Join(".", p.Skip(d + 1).Select(Function(x) If(x = "*" OrElse Regex.IsMatch(x, "^[A-Za-z_][\w$#@]*$"), x, "[" & x.Replace("]", "]]") & "]"))))
+          t(k) = W(String.Join(".", p.Skip(d + 1).Select(Function(x) If(x = "*", x, "[" & x.Replace("]", "]]") & "]"))))
         End If
       End If
       k += 1
     End While
   End Sub
 
-  ' GETDATE, SCOPE_IDENTITY, @@IDENTITY, LEN, ISNULL, SUBSTRING, CONVERT and CAST.
+  ' GETDATE, SCOPE_IDENTITY, @@IDENTITY, LEN, ISNULL, SUBSTRING and CONVERT (CAST is SQLite's own).
   Private Sub Funcs(t As List(Of Tok), c As Ctx)
     Dim k = -1
     While k + 1 < t.Count
@@ -333,9 +329,6 @@ Public Module TSql
         Case "ISNULL" : t(k) = W("ifnull")
         Case "SUBSTRING" : t(k) = W("substr")
         Case "CONVERT" : If args.Count >= 2 AndAlso args(0).Count > 0 Then rep = CastTo(args(0)(0).Bare(), args(1), c)
-        Case "CAST"
-          Dim asAt = args(0).FindLastIndex(Function(x) x.Kw("AS"))
-          If asAt > 0 AndAlso asAt + 1 < args(0).Count Then rep = CastTo(args(0)(asAt + 1).Bare(), args(0).Take(asAt).ToList(), c)
       End Select
       If rep IsNot Nothing Then   ' the first token of the replacement is not looked at again
         t.RemoveRange(k, e - k + 1)

@@ -1,6 +1,6 @@
 ' Stand-in for SQL Server (development and testing only, not SQL Server).
 ' Tds.vb: the TDS 7.x protocol of one client connection: PRELOGIN, LOGIN7, SQL batches, RPC
-' (sp_executesql), transaction requests and attention, and the tokens written back.
+' (sp_executesql) and attention, and the tokens written back.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Numerics
@@ -137,10 +137,10 @@ Public Class TdsWriter
   End Sub
 End Class
 
-Public Class TdsSession
+Public Class TdsClient
   Private ReadOnly tcp As TcpClient, ns As NetworkStream, spid As Integer
   Private packetSize As Integer = 4096
-  Private sess As SqlSession
+  Private runner As SqlRunner
   Private Shared lastSpid As Integer = 50
 
   Public Sub New(c As TcpClient)
@@ -208,7 +208,7 @@ Public Class TdsSession
           If Not ok Then Exit Do
           packetSize = size
           Continue Do
-        ElseIf sess Is Nothing Then
+        ElseIf runner Is Nothing Then
           Exit Do
         ElseIf type = 6 Then
           Program.Trace("attention")
@@ -222,7 +222,7 @@ Public Class TdsSession
       Loop
     Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ObjectDisposedException
     Finally
-      sess?.Close()
+      runner?.Close()
       tcp.Close()
     End Try
   End Sub
@@ -240,7 +240,7 @@ Public Class TdsSession
       w.Done(&HFD, 2, 0, 0)
       Return False
     End If
-    sess = New SqlSession(found)
+    runner = New SqlRunner(found)
     w.Env(1, found, "master")
     w.Message(5701, 2, 0, $"Changed database context to '{found}'.")
     w.EnvBytes(7, TdsWriter.Collation, {})
@@ -256,13 +256,13 @@ Public Class TdsSession
     Try
       If (status And &H18) <> 0 Then   ' the pool's connection reset
         w.EnvBytes(18, {}, {})
-        Dim old = sess.Db
-        If sess.Reset() Then w.Env(1, sess.Db, old)
+        Dim old = runner.Db
+        If runner.Reset() Then w.Env(1, runner.Db, old)
       End If
       Dim hdr = If(data.Length >= 4, BitConverter.ToInt32(data, 0), 0)   ' skip ALL_HEADERS
       If hdr < 4 OrElse hdr > data.Length Then hdr = 0
       If type = 1 Then
-        Results(w, sess.Execute(Encoding.Unicode.GetString(data, hdr, data.Length - hdr), Nothing), False)
+        Results(w, runner.Execute(Encoding.Unicode.GetString(data, hdr, data.Length - hdr), Nothing), False)
       ElseIf type = 3 Then
         Rpc(New BinaryReader(New MemoryStream(data, hdr, data.Length - hdr), Encoding.Unicode), w)
       Else   ' transaction manager request (SqlConnection.BeginTransaction)
@@ -321,7 +321,7 @@ Public Class TdsSession
       ElseIf prms.Count = 0 OrElse Not TypeOf prms(0).Value Is String Then
         res = New List(Of Result) From {Result.Fail(214, "Procedure expects parameter '@statement' of type 'ntext/nchar/nvarchar'.")}
       Else
-        res = sess.Execute(CStr(prms(0).Value), prms.Skip(2).ToList())
+        res = runner.Execute(CStr(prms(0).Value), prms.Skip(2).ToList())
       End If
       Dim failed = res.Any(Function(x) x.ErrNum <> 0)
       Results(w, res, True)
@@ -331,12 +331,12 @@ Public Class TdsSession
     End While
   End Sub
 
-  ' A parameter value, in the types SqlClient sends for AddWithValue: INTN, BITN, FLTN, DATETIMN,
-  ' GUID, DECIMALN/NUMERICN, character and binary types (also PLP, for max), NTEXT/TEXT/IMAGE.
   Private Shared Function Str(r As BinaryReader, chars As Integer) As String
     Return Encoding.Unicode.GetString(r.ReadBytes(chars * 2))
   End Function
 
+  ' A parameter value, in the types SqlClient sends for AddWithValue: INTN, BITN, FLTN, DATETIMN,
+  ' DECIMALN/NUMERICN, character and binary types (also PLP, for max), NTEXT/TEXT/IMAGE.
   Private Shared Function ReadValue(c As BinaryReader, ByRef isText As Boolean) As Object
     Dim ty = c.ReadByte(), scale = 0
     If ty = &H1F Then Return Nothing   ' NULLTYPE
@@ -364,7 +364,7 @@ Public Class TdsSession
       Return If(n = -1, Nothing, Decode(ty, c.ReadBytes(n), isText))
     ElseIf ty = &H6A OrElse ty = &H6C Then
       scale = c.ReadBytes(3)(2)   ' max length, precision, scale
-    ElseIf {&H26, &H68, &H6D, &H6F, &H24}.Contains(ty) Then
+    ElseIf {&H26, &H68, &H6D, &H6F}.Contains(ty) Then
       c.ReadByte()   ' max length
     Else
       Throw New NotSupportedException($"Parameter type 0x{ty:X2} is not supported by this SQL Server stand-in.")
@@ -376,12 +376,7 @@ Public Class TdsSession
       Case &H26 : Return If(len = 1, v(0), If(len = 2, BitConverter.ToInt16(v, 0), If(len = 4, BitConverter.ToInt32(v, 0), BitConverter.ToInt64(v, 0))))
       Case &H68 : Return v(0) <> 0
       Case &H6D : Return If(len = 4, BitConverter.ToSingle(v, 0), BitConverter.ToDouble(v, 0))
-      Case &H6F   ' days since 1900 and 1/300 s, or days and minutes
-        If len = 4 Then Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToUInt16(v, 0)).AddMinutes(BitConverter.ToUInt16(v, 2))
-        Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(v, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(v, 4) / 0.3))
-      Case &H24
-        isText = True
-        Return New Guid(v)
+      Case &H6F : Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(v, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(v, 4) / 0.3))   ' days, 1/300 s
     End Select
     Return If(v(0) = 1, 1, -1) * CDbl(New BigInteger(v.Skip(1).Append(CByte(0)).ToArray())) / Math.Pow(10, scale)   ' sign, magnitude
   End Function

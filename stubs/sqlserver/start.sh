@@ -1,23 +1,17 @@
 #!/usr/bin/env bash
-# Stand-in for SQL Server (development and testing only, not SQL Server): builds the TDS server
-# in this folder when its sources changed, starts it in the background and waits for its port.
-#
-#   start.sh [start] [DATA_DIR]   start (databases are SQLite files in DATA_DIR)
-#   start.sh stop                 stop it
-#   start.sh status               say whether it runs
-#   start.sh exec COMMAND...      run a client where the stand-in is reachable (see SQLSTANDIN_NETNS)
-#
-# Environment: SQLSTANDIN_DATA   data folder when none is given (default: data/ beside this script)
-#              SQLSTANDIN_PORT   TCP port on 127.0.0.1 (default 1433); SQL Browser is 127.0.0.1 UDP 1434
-#              SQLSTANDIN_INSTANCE  instance name (default CYROFEN)
-#              SQLSTANDIN_TRACE=1   log each statement to DATA_DIR/server.log
-#              SQLSTANDIN_NETNS=1   start it in a network namespace of its own that has only loopback.
-#                 Mono resolves the machine's own name to its non-loopback addresses, so a Mono client
-#                 using "<machine name>\CYROFEN" reaches 127.0.0.1 only inside such a namespace: run
-#                 it with "start.sh exec mono Program.exe".
+# Stand-in for SQL Server (development and testing only, not SQL Server): builds the TDS server in
+# this folder when its sources changed, starts it in the background and waits for its port.
+#   start.sh [start] [DATA_DIR]   start; the databases are SQLite files in DATA_DIR
+#   start.sh stop | status
+#   start.sh exec COMMAND...      run a client where the stand-in can be reached (see SQLSTANDIN_NETNS)
+# Environment: SQLSTANDIN_DATA (default: data/ beside this script), SQLSTANDIN_PORT (TCP on 127.0.0.1,
+# default 1433; SQL Browser is UDP 1434), SQLSTANDIN_INSTANCE (default CYROFEN), SQLSTANDIN_TRACE=1
+# (log each statement to DATA_DIR/server.log), SQLSTANDIN_NETNS=1 (run it in a network namespace
+# of its own with only loopback: Mono resolves the machine's own name to its non-loopback
+# addresses, so a Mono client using "<machine name>\CYROFEN" reaches 127.0.0.1 only there).
 set -euo pipefail
 here="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
-pidfile="$here/.server.pid"
+pidfile="$here/.server-$(readlink /proc/self/ns/net | tr -dc 0-9)-${SQLSTANDIN_PORT:-1433}.pid"   # one per network namespace and port
 port="${SQLSTANDIN_PORT:-1433}"
 export DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 

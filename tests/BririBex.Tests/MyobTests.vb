@@ -238,15 +238,27 @@ Public Class MyobTests
         Dim pending As Long = CLng(Db.Scalar(leaveSql, annual, emp, New DateTime(2024, 5, 7, 8, 0, 0), False, 456))
 
         Dim pendingIDs = Function(f As frmAnnualLeaveView) CType(f.dgPending.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))).ToList()
-        Using frm As New frmAnnualLeaveView
-            frm.Show()
-            frm.tabShow.SelectedTab = frm.tabShow.Tabs.First(Function(t) t.Key = "Pending")
-            Application.DoEvents()
-            Assert.That(pendingIDs(frm), Has.Member(approved).And.No.Member(pending))
-            ' The Pending group's "Send To" item, clicked as a user does.
-            frm.UltraExplorerBar1.Controls.OfType(Of Button)().First(Function(b) b.Text = "Send To").PerformClick()
-            Assert.That(pendingIDs(frm), Has.No.Member(approved))
-        End Using
+        Dim permission As String = gPermission
+        Try
+            ' A User has no Send To; an Administrator sends.
+            gPermission = "User"
+            Using frm As New frmAnnualLeaveView
+                frm.Show()
+                Assert.That(frm.UltraExplorerBar1.Groups(1).Visible, [Is].False)
+            End Using
+            gPermission = "Administrator"
+            Using frm As New frmAnnualLeaveView
+                frm.Show()
+                frm.tabShow.SelectedTab = frm.tabShow.Tabs.First(Function(t) t.Key = "Pending")
+                Application.DoEvents()
+                Assert.That(pendingIDs(frm), Has.Member(approved).And.No.Member(pending))
+                ' The Pending group's "Send To" item, clicked as a user does.
+                frm.UltraExplorerBar1.Controls.OfType(Of Button)().First(Function(b) b.Text = "Send To").PerformClick()
+                Assert.That(pendingIDs(frm), Has.No.Member(approved))
+            End Using
+        Finally
+            gPermission = permission
+        End Try
 
         Assert.That(Lines(), [Is].EqualTo({"Leave" & tag & "|Pat|" & Config("MYOBAnnualLeave") & "|06/05/2024|7.6"}))
         Dim sentFlags As DataTable = Db.Rows("SELECT LeaveID, LeaveIsSentToMYOB FROM tLeave WHERE LeaveID IN (@p0, @p1) ORDER BY LeaveID", approved, pending)

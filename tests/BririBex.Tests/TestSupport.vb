@@ -12,6 +12,9 @@ Public Class TestSetup
     <OneTimeSetUp>
     Public Sub CreateDatabaseThroughFirstRun()
         Environment.CurrentDirectory = TestContext.CurrentContext.TestDirectory
+        ' A new installation: the settings as shipped, before the first start.
+        clsAppConfigSettings.WriteSetting("ConnectionString", "")
+        clsAppConfigSettings.WriteSetting("FirstRun", "1")
         ReadSettings()
         Using drv As New FormDriver
             drv.On("frmDatabaseConnectionLost", Sub(f) FormDriver.Click(f, "btnCreate"))
