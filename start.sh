@@ -17,5 +17,4 @@ trap 'stubs/sqlserver/start.sh stop' EXIT
 stubs/sqlserver/start.sh "$PWD/stubs/sqlserver/data"
 export ODBCSYSINI="$(stubs/myob/register.sh)"
 export LANG=en_AU.UTF-8 MONO_IOMAP=all
-cd src/bin/Debug/net48
-mono BririBex.exe "$@"
+(cd src/bin/Debug/net48 && mono BririBex.exe "$@")

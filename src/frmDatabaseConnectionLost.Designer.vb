@@ -67,7 +67,7 @@ Partial Class frmDatabaseConnectionLost
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(484, 161)
+        Me.ClientSize = New System.Drawing.Size(484, 175)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnNo)
         Me.Controls.Add(Me.btnCreate)
