@@ -266,15 +266,6 @@ Public Class frmByJobSummaryView
         dtFrom.Value = Now.AddDays(weekstartday)
 
         PopulateDataGrid()
-
-        Select Case gPermission
-            Case "Administrator"
-
-            Case "User"
-                UltraExplorerBar1.Groups(0).Items("Send To").Visible = False
-            Case "Viewer"
-                UltraExplorerBar1.Groups(0).Items("Send To").Visible = False
-        End Select
     End Sub
 
 

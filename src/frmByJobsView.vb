@@ -127,14 +127,6 @@ Public Class frmByJobsView
         ' initial value.
         dtFrom.Value = Now().AddDays(weekDayStart)
         PopulateDataGrid()
-
-        Select Case gPermission
-            Case "Administrator"
-            Case "User"
-                UltraExplorerBar1.Groups(0).Items("Send To").Visible = False
-            Case "Viewer"
-                UltraExplorerBar1.Groups(0).Items("Send To").Visible = False
-        End Select
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
