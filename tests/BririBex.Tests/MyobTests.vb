@@ -138,9 +138,9 @@ Public Class MyobTests
 
     <TearDown>
     Public Sub RemoveCompanyFile()
+        If Directory.Exists(tempDir) Then Directory.Delete(tempDir, True)
         SetConfig("MYOBDatabase", "")
         SetConfig("MYOBExecutable", "")
-        If Directory.Exists(tempDir) Then Directory.Delete(tempDir, True)
     End Sub
 
 #Region "Jobs"
