@@ -93,7 +93,7 @@ Public Class frmContactAddEdit
                 Exit Sub
             End If
 
-            lngID = CheckIfContactExists()
+            If lngID = 0 Then lngID = CheckIfContactExists()
 
             If Me.chkIsActive.Checked = True Then
                 intIsActive = 1

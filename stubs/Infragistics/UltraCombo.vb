@@ -82,8 +82,15 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        ''' <summary>Shows the source's rows; raises InitializeLayout. No row is chosen afterwards.</summary>
+        ''' <summary>Shows the source's rows; raises InitializeLayout. The chosen row stays chosen
+        ''' when the new rows hold its value (combos sharing one reloaded list keep their choice);
+        ''' otherwise no row is chosen afterwards.</summary>
         Public Sub DataBind()
+            Dim kept As Object = Nothing
+            Try
+                If SelectedIndex >= 0 Then kept = Value
+            Catch ex As Exception
+            End Try
             m_table = TableOf(m_source)
             m_layout.Bands.Clear()
             m_rows.Clear()
@@ -108,6 +115,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 SelectedIndex = -1
                 SelectedIndex = -1
                 Text = ""
+                If kept IsNot Nothing AndAlso IndexOfValue(kept) >= 0 Then SelectedIndex = IndexOfValue(kept)
                 Dim w = 0
                 If m_layout.Bands.Count > 0 Then
                     For Each c In m_layout.Bands(0).Columns
