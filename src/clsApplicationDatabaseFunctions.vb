@@ -19,14 +19,14 @@ Public Class clsApplicationDatabaseFunctions
 
 #Region "Helpers"
 
-    Private Shared Function Param(ByVal strName As String, ByVal objValue As Object) As SqlParameter
+    Friend Shared Function Param(ByVal strName As String, ByVal objValue As Object) As SqlParameter
         If objValue Is Nothing Then objValue = DBNull.Value
         Return New SqlParameter(strName, objValue)
     End Function
 
     ''' <summary>Runs the query and returns the first column of its first row as a Long, or 0 when
     ''' there is no row, the value is NULL or the query fails.</summary>
-    Private Function GetID(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Long
+    Friend Shared Function GetID(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Long
         Try
             Dim ds As DataSet = SQLHelper.ExecuteDataSet(mdlStartUp.gConnectionString, CommandType.Text, strSQL, params)
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(ds.Tables(0).Rows(0).Item(0)) Then
@@ -38,7 +38,7 @@ Public Class clsApplicationDatabaseFunctions
         Return 0
     End Function
 
-    Private Function Execute(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Integer
+    Friend Shared Function Execute(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Integer
         Try
             Return SQLHelper.ExecuteNonQuery(mdlStartUp.gConnectionString, CommandType.Text, strSQL, params)
         Catch ex As Exception

@@ -1,39 +1,12 @@
 Imports System.Data.SqlClient
 Imports System.Globalization
+Imports BririBex.clsApplicationDatabaseFunctions
 
 ''' <summary>
 ''' Absence and transaction types, imported transactions, announcements, the week and day
 ''' settings the reports start from, the hours:minutes display and the "sent to MYOB" marks.
 ''' </summary>
 Public Class clsTimeAndattendanceSystem
-
-    Private Shared Function Param(ByVal strName As String, ByVal objValue As Object) As SqlParameter
-        If objValue Is Nothing Then objValue = DBNull.Value
-        Return New SqlParameter(strName, objValue)
-    End Function
-
-    ''' <summary>Runs the query and returns the first column of its first row as a Long, or 0 when
-    ''' there is no row, the value is NULL or the query fails.</summary>
-    Private Function GetID(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Long
-        Try
-            Dim ds As DataSet = SQLHelper.ExecuteDataSet(mdlStartUp.gConnectionString, CommandType.Text, strSQL, params)
-            If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(ds.Tables(0).Rows(0).Item(0)) Then
-                Return CLng(ds.Tables(0).Rows(0).Item(0))
-            End If
-        Catch ex As Exception
-            LoggingError("clsTimeAndattendanceSystem.GetID - " & ex.Message)
-        End Try
-        Return 0
-    End Function
-
-    Private Function Execute(ByVal strSQL As String, ByVal ParamArray params() As SqlParameter) As Integer
-        Try
-            Return SQLHelper.ExecuteNonQuery(mdlStartUp.gConnectionString, CommandType.Text, strSQL, params)
-        Catch ex As Exception
-            LoggingError("clsTimeAndattendanceSystem.Execute - " & ex.Message)
-            Return 0
-        End Try
-    End Function
 
 #Region "Types"
 
