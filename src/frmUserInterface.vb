@@ -34,13 +34,13 @@ Public Class frmUserInterface
 
         lblMsg.Text = ""
         frmSelect = frmType.Key_Board
-        ShowForm()
-        lblAnnouncement.Text = "dafa"
+        SetTimer()
     End Sub
 
     Private Sub ShowForm()
         Select Case frmSelect
             Case frmType.Key_Board
+                lblAnnouncement.Text = GetDailyMessage(lblAnnouncement.Text)
                 frm = New frmNumericKeyBoard
                 frm.ShowDialog()
 
@@ -67,12 +67,14 @@ Public Class frmUserInterface
                     Case "Start Shift"
                         frmSelect = frmType.Key_Board
                         SaveTransactionRecord(gContactID, Now, acAction.Start_Shift, 0)
+                        SaveOnSiteRecord(gContactID, True)
                         ' Now is read separately for the save and for the message, so the time
                         ' shown can differ slightly from the time saved.
                         lblMsg.Text = gContact & " - Start Shift - " & Format(Now, "dd/MM/yyyy HH:mm:ss")
                     Case "End Shift"
                         frmSelect = frmType.Key_Board
                         SaveTransactionRecord(gContactID, Now, acAction.End_Shift, 0)
+                        SaveOnSiteRecord(gContactID, False)
                         lblMsg.Text = gContact & " - End Shift - " & Format(Now, "dd/MM/yyyy HH:mm:ss")
                     Case "Start Break"
                         frmSelect = frmType.Key_Board

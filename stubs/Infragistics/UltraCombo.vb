@@ -150,6 +150,8 @@ Namespace Infragistics.Win.UltraWinGrid
                     SelectedIndex = i
                     m_value = Nothing
                 Else
+                    ' Under Mono a bound combo takes -1 only when it is set twice (as in DataBind).
+                    SelectedIndex = -1
                     SelectedIndex = -1
                     Text = ""
                     m_value = If(v Is DBNull.Value, Nothing, v)
