@@ -181,18 +181,19 @@ Public Class frmTransactionUserAddEdit
     Private Sub frmTransactionAddEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
+        ' Defaults of 08:00 to 17:00 are set first; PopulateForm runs last so a stored record can
+        ' overwrite them.
         dtDate.Value = Now
+        cmbHours.Value = "08"
+        cmbMinutes.Value = "00"
+        cmbHoursEnd.Value = "17"
+        cmbMinsEnd.Value = "00"
 
         PopulateCombo()
         PopulateHoursCombo()
         PopulateMinutesCombo()
         PopulateEmployerCombo()
-        ' The combos must be bound before values drawn from their lists are assigned: first the
-        ' defaults of 08:00 to 17:00, then PopulateForm, so a stored record can overwrite them.
-        cmbHours.Value = "08"
-        cmbMinutes.Value = "00"
-        cmbHoursEnd.Value = "17"
-        cmbMinsEnd.Value = "00"
+        ' The combos must be bound before PopulateForm assigns values drawn from their lists.
         PopulateForm()
 
     End Sub

@@ -106,74 +106,45 @@ Namespace Infragistics.Win.UltraWinExplorerBar
     End Class
 
     Public Class ItemsCollection
-        Implements IEnumerable(Of UltraExplorerBarItem)
+        Inherits List(Of UltraExplorerBarItem)
         Private ReadOnly m_group As UltraExplorerBarGroup
-        Private ReadOnly m_list As New List(Of UltraExplorerBarItem)
         Friend Sub New(ByVal group As UltraExplorerBarGroup)
             m_group = group
         End Sub
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraExplorerBarItem
+        Default Public Overloads ReadOnly Property Item(ByVal key As String) As UltraExplorerBarItem
             Get
-                Return m_list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(ByVal key As String) As UltraExplorerBarItem
-            Get
-                For Each i In m_list
+                For Each i In Me
                     If String.Equals(i.Key, key, StringComparison.OrdinalIgnoreCase) Then Return i
                 Next
                 Throw New ArgumentException("Key not found: " & key, "key")
             End Get
         End Property
-        Public Sub AddRange(ByVal items As UltraExplorerBarItem())
+        Public Overloads Sub AddRange(ByVal items As UltraExplorerBarItem())
             For Each i In items
                 i.Bar = m_group.Bar
-                m_list.Add(i)
+                Add(i)
             Next
             If m_group.Bar IsNot Nothing Then m_group.Bar.Rebuild()
         End Sub
-        Public Function GetEnumerator() As IEnumerator(Of UltraExplorerBarItem) Implements IEnumerable(Of UltraExplorerBarItem).GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
     End Class
 
     Public Class GroupsCollection
-        Implements IEnumerable(Of UltraExplorerBarGroup)
+        Inherits List(Of UltraExplorerBarGroup)
         Private ReadOnly m_bar As UltraExplorerBar
-        Private ReadOnly m_list As New List(Of UltraExplorerBarGroup)
         Friend Sub New(ByVal bar As UltraExplorerBar)
             m_bar = bar
         End Sub
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraExplorerBarGroup
-            Get
-                Return m_list(index)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return m_list.Count
-            End Get
-        End Property
-        Public Sub AddRange(ByVal groups As UltraExplorerBarGroup())
+        Public Overloads Sub AddRange(ByVal groups As UltraExplorerBarGroup())
             For Each g In groups
                 g.Bar = m_bar
                 For Each i In g.Items
                     i.Bar = m_bar
                 Next
-                m_list.Add(g)
+                Add(g)
             Next
-            If m_bar.SelectedGroup Is Nothing AndAlso m_list.Count > 0 Then m_bar.SelectedGroup = m_list(0)
+            If m_bar.SelectedGroup Is Nothing AndAlso Count > 0 Then m_bar.SelectedGroup = Me(0)
             m_bar.Rebuild()
         End Sub
-        Public Function GetEnumerator() As IEnumerator(Of UltraExplorerBarGroup) Implements IEnumerable(Of UltraExplorerBarGroup).GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
     End Class
 
     Public Class UltraExplorerBar

@@ -40,35 +40,18 @@ Namespace Infragistics.Win.UltraWinTabControl
     End Class
 
     Public Class TabsCollection
-        Implements IEnumerable(Of UltraTab)
+        Inherits List(Of UltraTab)
         Private ReadOnly m_owner As UltraTabControl
-        Private ReadOnly m_list As New List(Of UltraTab)
         Friend Sub New(ByVal owner As UltraTabControl)
             m_owner = owner
         End Sub
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraTab
-            Get
-                Return m_list(index)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return m_list.Count
-            End Get
-        End Property
-        Public Sub AddRange(ByVal tabs As UltraTab())
+        Public Overloads Sub AddRange(ByVal tabs As UltraTab())
             For Each t In tabs
                 t.Owner = m_owner
-                m_list.Add(t)
+                Add(t)
             Next
             m_owner.TabsAdded()
         End Sub
-        Public Function GetEnumerator() As IEnumerator(Of UltraTab) Implements IEnumerable(Of UltraTab).GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return m_list.GetEnumerator()
-        End Function
     End Class
 
     Public Class ActiveTabChangedEventArgs
