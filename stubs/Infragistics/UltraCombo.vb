@@ -82,13 +82,13 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        ''' <summary>Shows the source's rows; raises InitializeLayout. The chosen row stays chosen
-        ''' when the new rows hold its value (combos sharing one reloaded list keep their choice);
-        ''' otherwise no row is chosen afterwards.</summary>
+        ''' <summary>Shows the source's rows; raises InitializeLayout. The chosen value (also one set
+        ''' before binding) stays chosen when the new rows hold it (combos sharing one reloaded list
+        ''' keep their choice); otherwise no row is chosen afterwards.</summary>
         Public Sub DataBind()
             Dim kept As Object = Nothing
             Try
-                If SelectedIndex >= 0 Then kept = Value
+                kept = Value
             Catch ex As Exception
             End Try
             m_table = TableOf(m_source)
