@@ -124,14 +124,14 @@ Public Class frmAnnualLeaveView
         dtTo.Value = Now
         PopulateDataGrid()
 
-        ' A User loses the send-to group, a Viewer also Approve and Reject; Print stays visible for
-        ' every role. Groups(1) is the send-to group, reached by position, so it relies on the
-        ' group order set in the designer.
+        ' Only "Viewer" changes anything here; Print stays visible for every role. Groups(1) is
+        ' the send-to group, reached by position, so it relies on the group order set in the
+        ' designer.
         Select Case gPermission
             Case "Administrator"
 
             Case "User"
-                UltraExplorerBar1.Groups(1).Visible = False
+
             Case "Viewer"
                 UltraExplorerBar1.Groups(1).Visible = False
                 UltraExplorerBar1.Groups(0).Items("Reject").Visible = False

@@ -284,6 +284,8 @@ Public Class frmContactAddEdit
                 If Not ds.Tables(0).Rows(0)("PaymentTypeID") Is System.DBNull.Value Then
                     Me.cmbPaymentType.Value = ds.Tables(0).Rows(0)("PaymentTypeID")
                 End If
+                Me.chkAllowAutoBreak.Checked = clsApplicationDatabaseFunctions.GetID("SELECT ContactOptionsAutoLogOn FROM tContactOptions WHERE (ContactID = @ContactID)", _
+                        clsApplicationDatabaseFunctions.Param("@ContactID", gContactID)) <> 0
 
             End If
 

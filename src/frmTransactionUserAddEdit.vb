@@ -227,6 +227,13 @@ Public Class frmTransactionUserAddEdit
             aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(dtTime.Value, "HH:mm:ss"))
 
             If gTransactionID > 0 Then
+                strTime = cmbHours.Value & ":" & cmbMinutes.Value
+                aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(CDate(strTime), "HH:mm:ss"))
+
+                If clsApplicationDatabaseFunctions.Execute("UPDATE tTransactions SET TransactionDateTime = @DateTime WHERE (TransactionID = @TransactionID)", _
+                        clsApplicationDatabaseFunctions.Param("@DateTime", aDateTimeIn), clsApplicationDatabaseFunctions.Param("@TransactionID", gTransactionID)) = 1 Then
+                    Me.Close()
+                End If
             Else
                 Dim SQLquery As String
 

@@ -64,16 +64,6 @@ Public Class AdminViewsTests
         Return CType(CType(Find(f, grid), UltraGrid).DataSource, DataSet).Tables(0)
     End Function
 
-    ''' <summary>Clicks the first grid row that matches, as a user picks a row.</summary>
-    Private Shared Sub Pick(ByVal f As Control, ByVal match As Func(Of DataRow, Boolean), Optional ByVal grid As String = "dg")
-        Application.DoEvents()
-        Dim v As DataGridView = Find(f, grid).Controls.OfType(Of DataGridView)().First()
-        Dim row As Integer = v.Rows.Cast(Of DataGridViewRow)().First(Function(r) match(CType(r.DataBoundItem, DataRowView).Row)).Index
-        Dim col As Integer = v.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        GetType(DataGridView).GetMethod("OnCellMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, _
-            {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
-    End Sub
-
     Private Shared Function Lines(ByVal t As DataTable) As List(Of String)
         Return t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToList()
     End Function
@@ -235,10 +225,10 @@ Public Class AdminViewsTests
             Assert.That(drv.Messages, [Is].Empty)
         End Using
 
-        ' The edit changed the contact in place: one contact, one options row.
+        ' The edit changed the contact in place: one contact, one options row, the option kept.
         Assert.That(added, [Is].EqualTo({"True"}))
         Assert.That(listed, [Is].EqualTo({"D" & tag & "|K1|Lee-Ray, Ann|5550"}))
-        Assert.That(options().Count, [Is].EqualTo(1))
+        Assert.That(options(), [Is].EqualTo({"True"}))
         Assert.That(Lines(Db.Rows("SELECT s.SalutationName, c.PaymentTypeID FROM xContacts c INNER JOIN xSalutation s ON c.SalutationID = s.SalutationID WHERE c.CompanyID = @p0", id)), _
                     [Is].EqualTo({"S" & tag & "|" & paymentType}))
     End Sub

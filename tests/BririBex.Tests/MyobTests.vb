@@ -240,13 +240,8 @@ Public Class MyobTests
         Dim pendingIDs = Function(f As frmAnnualLeaveView) CType(f.dgPending.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))).ToList()
         Dim permission As String = gPermission
         Try
-            ' A User has no Send To; an Administrator sends.
+            ' Only a Viewer loses Send To; a User sends, as an Administrator does.
             gPermission = "User"
-            Using frm As New frmAnnualLeaveView
-                frm.Show()
-                Assert.That(frm.UltraExplorerBar1.Groups(1).Visible, [Is].False)
-            End Using
-            gPermission = "Administrator"
             Using frm As New frmAnnualLeaveView
                 frm.Show()
                 frm.tabShow.SelectedTab = frm.tabShow.Tabs.First(Function(t) t.Key = "Pending")

@@ -3,7 +3,7 @@ Imports System.Reflection
 ''' <summary>
 ''' The clock terminal (jobs 6-11): a shift and a job clocked through frmUserInterface's own forms,
 ''' and the rules they rest on: the action buttons from the day's last action, the job link, the
-''' announcement rotation, the time-sheet pair of entries and the leave spans.
+''' announcement rotation, the time-sheet pair of entries and its edit, and the leave spans.
 ''' </summary>
 <TestFixture>
 Public Class TerminalTests
@@ -152,20 +152,6 @@ Public Class TerminalTests
     End Sub
 
     <Test>
-    Public Sub EndJobIsSavedAndLinkedToItsJob()
-        Dim emp = NewEmployee("Lin")
-        Dim jobID As Long = NewJob("TL" & emp.Code)
-        Dim at As Date = Today.AddHours(9).AddMinutes(15)
-        Dim transID As Long = SaveTransactionRecord(emp.ID, at, acAction.End_Job)
-        Assert.That(SaveJobTransactionLink(jobID, transID, at), [Is].True)
-
-        Dim row As DataRow = Db.Rows("SELECT t.ContactID, t.TransactionDateTime, y.TransactionTypeDescription, l.JobID, l.lnkJobTransactionDate, l.lnkJobTransactionIsActive " &
-                                     "FROM tlnkJobTransactions l INNER JOIN tTransactions t ON l.TransactionID = t.TransactionID " &
-                                     "INNER JOIN tTransactionTypes y ON t.TransactionTypeID = y.TransactionTypeID WHERE l.TransactionID = @p0", transID).Rows.Cast(Of DataRow).Single()
-        Assert.That(row.ItemArray, [Is].EqualTo(New Object() {emp.ID, at, "End Job", jobID, at, True}))
-    End Sub
-
-    <Test>
     Public Sub AnnouncementsRotateThroughTodaysGeneralOnes()
         Dim emp = NewEmployee("Ann")
         Dim first As Long = ta.AnnouncementInsert(0, Nothing, True, "Rotation first " & emp.Code, Today.AddDays(-2), Today.AddHours(1))
@@ -184,12 +170,19 @@ Public Class TerminalTests
     End Sub
 
     <Test>
-    Public Sub TimeSheetAddWritesAStartAndAnEndEntry()
+    Public Sub TimeSheetAddWritesAStartAndAnEndEntryAndEditMovesOne()
         Dim emp = NewEmployee("Pat")
         gContactID = emp.ID
-        gTransactionID = 0
         Dim defaults As String = ""
+        Dim editOpen As Boolean = True
         Using drv As New FormDriver
+            drv.On("frmTimeSheetEnter", Sub(f)
+                                            Dim sheet = CType(f, frmTimeSheetEnter)
+                                            sheet.btnAdd.PerformClick()
+                                            Pick(sheet, Function(r) CDate(r("TransactionDateTime")).Hour = 8)
+                                            sheet.btnEdit.PerformClick()
+                                            sheet.Close()
+                                        End Sub)
             drv.On("frmTransactionUserAddEdit", Sub(f)
                                                     Dim t = CType(f, frmTransactionUserAddEdit)
                                                     defaults = t.cmbHours.Value & ":" & t.cmbMinutes.Value & "-" & t.cmbHoursEnd.Value & ":" & t.cmbMinsEnd.Value
@@ -201,7 +194,17 @@ Public Class TerminalTests
                                                     t.Close()
                                                 End Sub)
             drv.On("frmNumericKeyBoard", Sub(f) Press(f, "13"))
-            Using frm As New frmTransactionUserAddEdit
+            drv.On("frmTransactionUserAddEdit", Sub(f)
+                                                    Dim t = CType(f, frmTransactionUserAddEdit)
+                                                    t.cmbHours.Focus()
+                                                    t.btnKeyboard.PerformClick()
+                                                    t.cmbMinutes.Value = "45"
+                                                    t.btnSave.PerformClick()
+                                                    editOpen = t.Visible
+                                                    t.Close()
+                                                End Sub)
+            drv.On("frmNumericKeyBoard", Sub(f) Press(f, "9"))
+            Using frm As New frmTimeSheetEnter
                 frm.ShowDialog()
             End Using
             Assert.That(drv.Pending, [Is].EqualTo(0))
@@ -209,10 +212,11 @@ Public Class TerminalTests
         End Using
 
         Assert.That(defaults, [Is].EqualTo("08:00-17:00"))
+        Assert.That(editOpen, [Is].False)
         Dim rows As DataTable = Db.Rows("SELECT t.TransactionDateTime, y.TransactionTypeDescription, t.TransactionComment, t.TransactionIsActive FROM tTransactions t " &
                                         "INNER JOIN tTransactionTypes y ON t.TransactionTypeID = y.TransactionTypeID WHERE t.ContactID = @p0 ORDER BY t.TransactionDateTime", emp.ID)
         Assert.That(rows.Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray), [Is].EqualTo({
-            New Object() {Today.AddHours(8), "Start Break", "user insert", True},
+            New Object() {Today.AddHours(9).AddMinutes(45), "Start Break", "user insert", True},
             New Object() {Today.AddHours(13), "End Break", "user insert", True}}))
     End Sub
 

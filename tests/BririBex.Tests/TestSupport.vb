@@ -96,3 +96,15 @@ Public Module Db
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
     End Function
 End Module
+
+Public Module Grids
+    ''' <summary>Clicks the first grid row that matches, as a user picks a row.</summary>
+    Public Sub Pick(ByVal f As Control, ByVal match As Func(Of DataRow, Boolean), Optional ByVal grid As String = "dg")
+        Application.DoEvents()
+        Dim v As DataGridView = FormDriver.Find(f, grid).Controls.OfType(Of DataGridView)().First()
+        Dim row As Integer = v.Rows.Cast(Of DataGridViewRow)().First(Function(r) match(CType(r.DataBoundItem, DataRowView).Row)).Index
+        Dim col As Integer = v.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        GetType(DataGridView).GetMethod("OnCellMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, _
+            {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+    End Sub
+End Module
