@@ -65,7 +65,7 @@ Public Class clsApplicationDatabaseFunctions
         Return CLng(objValue)
     End Function
 
-    Private Function ConfigurationGetValue(ByVal strKey As String) As String
+    Friend Function ConfigurationGetValue(ByVal strKey As String) As String
         Try
             Dim ds As DataSet = SQLHelper.ExecuteDataSet(mdlStartUp.gConnectionString, CommandType.Text, _
                 "SELECT ConfigurationValue FROM tConfiguration WHERE (ConfigurationKey = @Key) ORDER BY ConfigurationID", New SqlParameter() {Param("@Key", strKey)})
@@ -247,36 +247,19 @@ Public Class clsApplicationDatabaseFunctions
                      Param("@Key", If(strKey, "")), Param("@Value", If(strValue, "")), Param("@Description", If(strDescription, "")))
     End Function
 
-    ''' <summary>The DayStart setting as "HH:mm:ss" text; "23:59:59" (the seeded value) when it is
-    ''' missing or not a time of day.</summary>
+    ''' <summary>The DayStart setting as "HH:mm:ss" text.</summary>
     Public Function ConfigurationGetDayStart() As String
-        Dim ts As TimeSpan
-        Dim strValue As String = ConfigurationGetValue("DayStart")
-        If strValue IsNot Nothing AndAlso TimeSpan.TryParse(strValue, CultureInfo.InvariantCulture, ts) _
-            AndAlso ts >= TimeSpan.Zero AndAlso ts < TimeSpan.FromDays(1) Then
-            Return New DateTime(ts.Ticks).ToString("HH:mm:ss", CultureInfo.InvariantCulture)
-        End If
-        Return "23:59:59"
+        Return ConfigurationGetValue("DayStart")
     End Function
 
-    ''' <summary>DefaultHoursPerDay as a number (e.g. 7.6), 8 when missing or not a number.</summary>
+    ''' <summary>DefaultHoursPerDay as a number (e.g. 7.6).</summary>
     Public Function ConfigurationGetDailyHours() As Double
-        Dim dblHours As Double
-        If Double.TryParse(ConfigurationGetValue("DefaultHoursPerDay"), NumberStyles.Float, CultureInfo.InvariantCulture, dblHours) AndAlso dblHours > 0 Then
-            Return dblHours
-        End If
-        Return 8
+        Return CDbl(ConfigurationGetValue("DefaultHoursPerDay"))
     End Function
 
-    ''' <summary>AutoReasonSelectDuration in seconds; 30 when missing or below 1 second, since the
-    ''' caller turns it into a timer interval.</summary>
+    ''' <summary>AutoReasonSelectDuration in seconds.</summary>
     Public Function ConfigurationGetAutoReasonSelectDuration() As Integer
-        Dim dblSeconds As Double
-        If Double.TryParse(ConfigurationGetValue("AutoReasonSelectDuration"), NumberStyles.Float, CultureInfo.InvariantCulture, dblSeconds) _
-            AndAlso dblSeconds >= 1 AndAlso dblSeconds <= Integer.MaxValue / 1000 Then
-            Return CInt(Math.Round(dblSeconds, MidpointRounding.AwayFromZero))
-        End If
-        Return 30
+        Return CInt(ConfigurationGetValue("AutoReasonSelectDuration"))
     End Function
 
 #End Region
@@ -307,8 +290,7 @@ Public Class clsApplicationDatabaseFunctions
 
     ''' <summary>
     ''' The timers of a device, by time. blnShowInactive True lists the inactive timers too (the grid
-    ''' shows an Is Active column), False only the active ones. The columns are there even when no
-    ''' row is, e.g. for device 0.
+    ''' shows an Is Active column), False only the active ones.
     ''' </summary>
     Public Function DigitalOutputTimerGetDataSet(ByVal lngDeviceID As Long, ByVal blnShowInactive As Boolean) As DataSet
         Dim strSQL As String = "SELECT TriggerTimerID, TriggerID, TriggerTimerOnTime, TriggerTimerDuration, TriggerTimerIsActive FROM tTriggerTimer WHERE (TriggerID = @DeviceID)"
@@ -318,44 +300,21 @@ Public Class clsApplicationDatabaseFunctions
                                             New SqlParameter() {Param("@DeviceID", lngDeviceID)})
         Catch ex As Exception
             LoggingError("clsApplicationDatabaseFunctions.DigitalOutputTimerGetDataSet - " & ex.Message)
-            Dim ds As New DataSet
-            With ds.Tables.Add("Table").Columns
-                .Add("TriggerTimerID", GetType(Integer))
-                .Add("TriggerID", GetType(Integer))
-                .Add("TriggerTimerOnTime", GetType(DateTime))
-                .Add("TriggerTimerDuration", GetType(Integer))
-                .Add("TriggerTimerIsActive", GetType(Boolean))
-            End With
-            Return ds
+            Return Nothing
         End Try
-    End Function
-
-    ''' <summary>Whole seconds from the duration text the dialog checked with IsNumeric.</summary>
-    Private Shared Function DurationSeconds(ByVal objDuration As Object) As Integer
-        Return CInt(Math.Round(CDbl(objDuration), MidpointRounding.AwayFromZero))
     End Function
 
     ''' <summary>Adds an active timer; returns the rows written (1), 0 on failure.</summary>
     Public Function DigitalOutputTimerInsert(ByVal lngDeviceID As Long, ByVal dtTime As DateTime, ByVal objDuration As Object) As Integer
-        Try
-            Return Execute("INSERT INTO tTriggerTimer (TriggerID, TriggerTimerOnTime, TriggerTimerDuration, TriggerTimerIsActive) VALUES (@DeviceID, @OnTime, @Duration, 1)", _
-                           Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", DurationSeconds(objDuration)))
-        Catch ex As Exception
-            LoggingError("clsApplicationDatabaseFunctions.DigitalOutputTimerInsert - " & ex.Message)
-            Return 0
-        End Try
+        Return Execute("INSERT INTO tTriggerTimer (TriggerID, TriggerTimerOnTime, TriggerTimerDuration, TriggerTimerIsActive) VALUES (@DeviceID, @OnTime, @Duration, 1)", _
+                       Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", CInt(objDuration)))
     End Function
 
     ''' <summary>Returns the rows written (1 when the timer exists), 0 on failure.</summary>
     Public Function DigitalOutputTimerUpdate(ByVal lngTimerID As Long, ByVal lngDeviceID As Long, ByVal dtTime As DateTime, ByVal objDuration As Object, ByVal blnIsActive As Boolean) As Integer
-        Try
-            Return Execute("UPDATE tTriggerTimer SET TriggerID = @DeviceID, TriggerTimerOnTime = @OnTime, TriggerTimerDuration = @Duration, TriggerTimerIsActive = @IsActive WHERE (TriggerTimerID = @TimerID)", _
-                           Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", DurationSeconds(objDuration)), _
-                           Param("@IsActive", blnIsActive), Param("@TimerID", lngTimerID))
-        Catch ex As Exception
-            LoggingError("clsApplicationDatabaseFunctions.DigitalOutputTimerUpdate - " & ex.Message)
-            Return 0
-        End Try
+        Return Execute("UPDATE tTriggerTimer SET TriggerID = @DeviceID, TriggerTimerOnTime = @OnTime, TriggerTimerDuration = @Duration, TriggerTimerIsActive = @IsActive WHERE (TriggerTimerID = @TimerID)", _
+                       Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", CInt(objDuration)), _
+                       Param("@IsActive", blnIsActive), Param("@TimerID", lngTimerID))
     End Function
 
 #End Region

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Globalization
 Imports BririBex.clsApplicationDatabaseFunctions
 
 ''' <summary>
@@ -69,24 +67,11 @@ Public Class clsTimeAndattendanceSystem
 #Region "Week, day and hours"
 
     ''' <summary>
-    ''' Days from today back to the last configured StartOfWeekDay (a weekday name such as "Monday"
-    ''' or its first three letters), 0 to -6, for Now.AddDays. Monday when the setting is missing or
-    ''' not a weekday.
+    ''' Days from today back to the last configured StartOfWeekDay (a weekday name such as "Monday"),
+    ''' 0 to -6, for Now.AddDays.
     ''' </summary>
     Public Function CheckStartOfWeekDay() As Integer
-        Dim startDay As DayOfWeek = DayOfWeek.Monday
-        Try
-            Dim ds As DataSet = SQLHelper.ExecuteDataSet(mdlStartUp.gConnectionString, CommandType.Text, _
-                "SELECT ConfigurationValue FROM tConfiguration WHERE (ConfigurationKey = @Key) ORDER BY ConfigurationID", New SqlParameter() {Param("@Key", "StartOfWeekDay")})
-            If ds.Tables(0).Rows.Count > 0 Then
-                Dim strValue As String = ds.Tables(0).Rows(0).Item(0).ToString().Trim()
-                For Each d As DayOfWeek In [Enum].GetValues(GetType(DayOfWeek))
-                    If strValue.Length >= 3 AndAlso d.ToString().StartsWith(strValue, StringComparison.OrdinalIgnoreCase) Then startDay = d
-                Next
-            End If
-        Catch ex As Exception
-            LoggingError("clsTimeAndattendanceSystem.CheckStartOfWeekDay - " & ex.Message)
-        End Try
+        Dim startDay As DayOfWeek = [Enum].Parse(GetType(DayOfWeek), New clsApplicationDatabaseFunctions().ConfigurationGetValue("StartOfWeekDay"))
         Return -((CInt(Today.DayOfWeek) - CInt(startDay) + 7) Mod 7)
     End Function
 
@@ -96,18 +81,13 @@ Public Class clsTimeAndattendanceSystem
     End Function
 
     ''' <summary>
-    ''' Minutes as "h:mm" text, e.g. 135 gives "2:15" and 480 gives "8:00"; fractions are rounded to
-    ''' the nearest minute. Nothing or DBNull gives "0:00"; text that is not a number (a cell
-    ''' already formatted) comes back unchanged.
+    ''' Minutes as "h:mm" text, e.g. 135 gives "2:15" and 480 gives "8:00". Nothing or DBNull gives
+    ''' "0:00".
     ''' </summary>
     Public Function FormatHoursMinutes(ByVal objMinutes As Object) As String
         If objMinutes Is Nothing OrElse IsDBNull(objMinutes) Then Return "0:00"
-        If TypeOf objMinutes Is String AndAlso Not IsNumeric(objMinutes) Then Return CStr(objMinutes)
-
-        Dim lngMinutes As Long = CLng(Math.Round(CDbl(objMinutes), MidpointRounding.AwayFromZero))
-        Dim strSign As String = If(lngMinutes < 0, "-", "")
-        lngMinutes = Math.Abs(lngMinutes)
-        Return strSign & (lngMinutes \ 60).ToString(CultureInfo.InvariantCulture) & ":" & (lngMinutes Mod 60).ToString("00", CultureInfo.InvariantCulture)
+        Dim lngMinutes As Long = CLng(objMinutes)
+        Return (lngMinutes \ 60) & ":" & Format(lngMinutes Mod 60, "00")
     End Function
 
 #End Region

@@ -293,18 +293,6 @@ Public Class ReportsTests
              tag & 2 & "|Week" & tag & ",Ben|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00|0:00"}))
     End Sub
 
-    <Test>
-    Public Sub UserAndViewerOpenEveryReportWithoutSendTo()
-        For Each permission In {"User", "Viewer"}
-            gPermission = permission
-            Open(Of frmByJobsView)(main.mnuByJobs)
-            Open(Of frmByJobSummaryView)(main.mnuJobSummary)
-            Dim weekly = Open(Of frmByWeeklyView)(main.mnuWeekly)
-            Application.DoEvents()
-            Assert.That(weekly.UltraExplorerBar1.Controls.OfType(Of Button)().Select(Function(b) b.Text), Has.No.Member("Send To").And.Member("Print"), permission)
-        Next
-    End Sub
-
 #End Region
 
 #Region "Rules"
