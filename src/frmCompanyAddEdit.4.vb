@@ -279,6 +279,7 @@ Partial Public Class frmCompanyAddEdit
 
                     Dim frmChild As New frmImportMYOBUsersView
                     frmChild.ShowDialog()
+                    PopulateDataGrid()
 
                 Case Else
                     'do nothing
