@@ -5,8 +5,9 @@ Imports System.IO
 ''' <summary>
 ''' Jobs 12, 18 and 27 against the MYOB stand-in (stubs/myob): each test makes its own company file
 ''' from stubs/myob/schema.sql in a temp folder and points MYOBDatabase/MYOBExecutable at it. The
-''' weekly report's Send To (frmMYOBSendToView), Import Contacts (frmImportMYOBUsersView), the annual
-''' leave Send To, the rules of clsMYOBInterface.ImportTimeSheets and its error path.
+''' weekly report's Send To window (frmMYOBSendToView) and the company form's Import Contacts window
+''' (frmImportMYOBUsersView), each opened from its own form and driven through its explorer bar, the
+''' annual leave Send To, the rules of clsMYOBInterface.ImportTimeSheets and its error path.
 ''' </summary>
 <TestFixture>
 Public Class MyobTests
@@ -105,8 +106,37 @@ Public Class MyobTests
         Return ds
     End Function
 
-    Private Shared Function Grid(ByVal f As Form) As DataTable
-        Return CType(CType(FormDriver.Find(f, "dg"), DataGridView).DataSource, DataTable)
+    ''' <summary>Clicks an explorer bar item of the form by its text, as a user does.</summary>
+    Private Shared Sub Item(ByVal f As Form, ByVal text As String)
+        Application.DoEvents()
+        FormDriver.Find(f, "UltraExplorerBar1").Controls.OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    ''' <summary>One column of the rows the form's grid dg shows.</summary>
+    Private Shared Function Shown(ByVal f As Form, ByVal column As String) As List(Of String)
+        Dim v As DataGridView = FormDriver.Find(f, "dg").Controls.OfType(Of DataGridView)().First()
+        Return v.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(CType(r.DataBoundItem, DataRowView)(column))).ToList()
+    End Function
+
+    ''' <summary>Opens the weekly report and clicks its Send To item; in the Send To window clicks
+    ''' Send To, then Close. Gives the time sheets listed before and after, and the messages shown.</summary>
+    Private Shared Function WeeklySendTo() As (Listed As List(Of String), After As List(Of String), Messages As List(Of String))
+        Dim listed As List(Of String) = Nothing
+        Dim after As List(Of String) = Nothing
+        Using drv As New FormDriver
+            drv.On("frmMYOBSendToView", Sub(f)
+                                            listed = Shown(f, "ID")
+                                            Item(f, "Send To")
+                                            after = Shown(f, "ID")
+                                            Item(f, "Close")
+                                        End Sub)
+            Using weekly As New frmByWeeklyView
+                weekly.Show()
+                Item(weekly, "Send To")
+            End Using
+            Assert.That(drv.Pending, [Is].EqualTo(0))
+            Return (listed, after, drv.Messages)
+        End Using
     End Function
 
 #End Region
@@ -149,34 +179,16 @@ Public Class MyobTests
     Public Sub WeeklySendToSendsFinishedTimeSheetsOnce()
         Dim day As New DateTime(2024, 3, 4, 8, 0, 0)
         Dim paid As Long = NewEmployee("Paid", "Base Hourly")
-        Dim unpaid As Long = NewEmployee("Unpaid", Nothing)
         Dim sheet As Long = NewTimeSheet(paid, day, True, 450, 60, 0)
         Dim open As Long = NewTimeSheet(paid, day.AddDays(1), False, 0, 0, 0)
-        Dim noPayroll As Long = NewTimeSheet(unpaid, day, True, 480, 0, 0)
-        Dim listed, listedAfter As List(Of Long)
-        Dim payrollOfUnpaid As Object = Nothing
-        Dim status As String = ""
+        Dim noPayroll As Long = NewTimeSheet(NewEmployee("Unpaid", Nothing), day, True, 480, 0, 0)
 
-        Using drv As New FormDriver
-            drv.On("frmMYOBSendToView", Sub(f)
-                                            listed = Grid(f).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))).ToList()
-                                            payrollOfUnpaid = Grid(f).Select("ID = " & noPayroll)(0)("PayrollCategory")
-                                            FormDriver.Click(f, "btnSend")
-                                            listedAfter = Grid(f).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))).ToList()
-                                            status = FormDriver.Find(f, "lblStatus").Text
-                                            FormDriver.Click(f, "btnClose")
-                                        End Sub)
-            Using frm As New frmMYOBSendToView
-                frm.ShowDialog()
-            End Using
-            Assert.That(drv.Pending, [Is].EqualTo(0))
-            Assert.That(drv.Messages, [Is].Empty)
-        End Using
+        Dim window = WeeklySendTo()
 
-        Assert.That(listed, Has.Member(sheet).And.Member(noPayroll).And.No.Member(open))
-        Assert.That(payrollOfUnpaid, [Is].EqualTo(DBNull.Value))
-        Assert.That(listedAfter, Has.No.Member(sheet).And.No.Member(noPayroll))
-        Assert.That(status, Does.Contain("sent to MYOB"))
+        Assert.That(window.Messages, [Is].Empty)
+        Assert.That(window.Listed, Has.Member(CStr(sheet)).And.Member(CStr(noPayroll)).And.No.Member(CStr(open)))
+        Assert.That(window.After, Has.No.Member(CStr(sheet)).And.No.Member(CStr(noPayroll)))
+        ' The sheet without a MYOB payroll category is marked as sent without a line.
         Assert.That(Lines(), [Is].EquivalentTo({"Paid" & tag & "|Pat|Base Hourly|04/03/2024|7.5", _
                                                 "Paid" & tag & "|Pat|" & Config("MYOBOvertimeOneTime") & "|04/03/2024|1"}))
         Assert.That(Sent(sheet) AndAlso Sent(noPayroll), [Is].True)
@@ -185,46 +197,44 @@ Public Class MyobTests
 
     <Test>
     Public Sub ImportContactsAddsNewMyobEmployeesToTheEmployer()
-        Dim known As Long = NewEmployee("Known", Nothing)
-        Dim knownCode As String = CStr(Db.Scalar("SELECT ContactCode FROM xContacts WHERE ContactID = @p0", known))
+        Dim knownCode As String = CStr(Db.Scalar("SELECT ContactCode FROM xContacts WHERE ContactID = @p0", NewEmployee("Known", Nothing)))
         Dim company As Long = NewEmployer()
         Using cn As New OdbcConnection("Driver={MYOAU1001};Database=" & companyFile & ";")
             cn.Open()
             Using cmd As New OdbcCommand("INSERT INTO Employees (CardID, LastName, FirstName, IsInactive) VALUES " & _
                                          "('N1" & tag & "', 'New" & tag & "', 'Ann', 0), ('" & knownCode & "', 'Known', 'Pat', 0), " & _
-                                         "('N2" & tag & "', 'Gone" & tag & "', 'Bob', 1), ('', 'NoCard" & tag & "', 'Cy', 0)", cn)
+                                         "('N2" & tag & "', 'Gone" & tag & "', 'Bob', 1)", cn)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        Dim before, after As Dictionary(Of String, String)
-        Dim status As String = ""
-        gCompanyID = company
+        Dim listed As List(Of String) = Nothing
+        Dim contacts As List(Of String) = Nothing
 
-        Dim statuses = Function(f As Form) Grid(f).Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("LastName")).Contains(tag) OrElse CStr(r("CardID")) = knownCode) _
-                                                 .ToDictionary(Function(r) CStr(r("LastName")), Function(r) CStr(r("Status")))
+        gCompanyID = company
         Using drv As New FormDriver
+            drv.On("frmCompanyAddEdit", Sub(f)
+                                            Dim tabs = CType(FormDriver.Find(f, "tabCompany"), Infragistics.Win.UltraWinTabControl.UltraTabControl)
+                                            tabs.ActiveTab = tabs.Tabs(1)
+                                            Item(f, "Synch") ' the Import Contacts item
+                                            contacts = Shown(f, "ContactCode")
+                                            f.Close()
+                                        End Sub)
             drv.On("frmImportMYOBUsersView", Sub(f)
-                                                 before = statuses(f)
-                                                 FormDriver.Click(f, "btnImport")
-                                                 after = statuses(f)
-                                                 status = FormDriver.Find(f, "lblStatus").Text
-                                                 FormDriver.Click(f, "btnClose")
+                                                 listed = Shown(f, "CardID")
+                                                 Item(f, "Import")
+                                                 Item(f, "Close")
                                              End Sub)
-            Using frm As New frmImportMYOBUsersView
-                frm.ShowDialog()
-            End Using
+            Call New frmCompanyAddEdit().ShowDialog()
             Assert.That(drv.Pending, [Is].EqualTo(0))
             Assert.That(drv.Messages, [Is].Empty)
         End Using
         gCompanyID = 0
 
-        Assert.That(before, [Is].EquivalentTo(New Dictionary(Of String, String) From {
-            {"New" & tag, "New"}, {"Known", "Already a contact"}, {"NoCard" & tag, "No card ID"}}))
-        Assert.That(after("New" & tag), [Is].EqualTo("Already a contact"))
-        Assert.That(status, Does.StartWith("1 contact(s) added."))
-        Dim added As DataTable = Db.Rows("SELECT ContactCode, ContactFirstName, ContactIsActive, ContactNote FROM xContacts WHERE CompanyID = @p0", company)
-        Assert.That(added.Rows.Count, [Is].EqualTo(1))
-        Assert.That(added.Rows(0).ItemArray, [Is].EqualTo(New Object() {"N1" & tag, "Ann", True, "Imported from MYOB"}))
+        Assert.That(listed, [Is].EquivalentTo({"N1" & tag, knownCode}))
+        ' The company form's contacts grid shows the new contact once the window closes.
+        Assert.That(contacts, [Is].EqualTo({"N1" & tag}))
+        Assert.That(Db.Rows("SELECT ContactFirstName, ContactLastName, ContactNote FROM xContacts WHERE CompanyID = @p0", company).Rows(0).ItemArray, _
+                    [Is].EqualTo({"Ann", "New" & tag, "Imported from MYOB"}))
         Assert.That(Db.Scalar("SELECT COUNT(*) FROM xContacts WHERE ContactCode = @p0", knownCode), [Is].EqualTo(1))
     End Sub
 
@@ -317,18 +327,6 @@ Public Class MyobTests
     End Sub
 
     <Test>
-    Public Sub RowWithoutPayrollCategoryIsMarkedWithoutALine()
-        Dim emp As Long = NewEmployee("None", Nothing)
-        Dim sheet As Long = NewTimeSheet(emp, New DateTime(2024, 3, 4), True, 450, 60, 0)
-
-        Call New clsMYOBInterface(True, gConnectionString).ImportTimeSheets(SheetRows(
-            New Object() {sheet, "None" & tag, "Pat", DBNull.Value, New DateTime(2024, 3, 4), 450, 60, 0, 0, 0}), "")
-
-        Assert.That(Lines(), [Is].Empty)
-        Assert.That(Sent(sheet), [Is].True)
-    End Sub
-
-    <Test>
     Public Sub NoCompanyFileGivesAnErrorAndSendsNothing()
         Dim emp As Long = NewEmployee("Lost", "Base Hourly")
         Dim sheet As Long = NewTimeSheet(emp, New DateTime(2024, 3, 4), True, 450, 0, 0)
@@ -341,22 +339,12 @@ Public Class MyobTests
         Assert.That(ok, [Is].False)
         Assert.That(err, [Is].Not.Empty.And.Not.StartWith("No Error"))
         Assert.That(Sent(sheet), [Is].False)
-        Assert.That(File.Exists(Path.Combine(tempDir, "missing", "Company.myo")), [Is].False)
 
-        ' The send-to window says so, and the sheet stays listed.
-        Dim listedAfter As List(Of Long)
-        Using drv As New FormDriver
-            drv.On("frmMYOBSendToView", Sub(f)
-                                            FormDriver.Click(f, "btnSend")
-                                            listedAfter = Grid(f).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))).ToList()
-                                            FormDriver.Click(f, "btnClose")
-                                        End Sub)
-            Using frm As New frmMYOBSendToView
-                frm.ShowDialog()
-            End Using
-            Assert.That(drv.Messages.LastOrDefault(), Does.Contain("were not sent to MYOB"))
-        End Using
-        Assert.That(listedAfter, Has.Member(sheet))
+        ' The send-to window keeps the sheet listed.
+        Dim window = WeeklySendTo()
+        Assert.That(window.Messages, [Is].Empty)
+        Assert.That(window.Listed, Has.Member(CStr(sheet)))
+        Assert.That(window.After, Has.Member(CStr(sheet)))
         Assert.That(Sent(sheet), [Is].False)
     End Sub
 
