@@ -72,17 +72,14 @@ Public Class frmMYOBSendToView
                     Dim waitForm As New frmWait("")
                     waitForm.Show()
                     Application.DoEvents()
-                    Try
-                        ' Read again rather than taken from the grid, so what is sent is what is
-                        ' pending now.
-                        ds = GetTimeSheetDataset()
-                        If ds.Tables(0).Rows.Count > 0 Then
-                            clsMyob.ImportTimeSheets(ds, strError)
-                        End If
-                    Finally
-                        waitForm.Close()
-                        PopulateGrid()
-                    End Try
+                    ' Read again rather than taken from the grid, so what is sent is what is
+                    ' pending now.
+                    ds = GetTimeSheetDataset()
+                    If ds.Tables(0).Rows.Count > 0 Then
+                        clsMyob.ImportTimeSheets(ds, strError)
+                    End If
+                    waitForm.Close()
+                    PopulateGrid()
 
                 Case "Close"
                     Me.Close()
