@@ -210,7 +210,6 @@ Public Class SqlRunner
 
   Private Function RunSql(text As String, prms As List(Of Prm), c As Ctx, kind As String) As Result
     Dim r As New Result With {.Cmd = If(kind = "SELECT", &HC1, If(kind = "INSERT", &HC3, If(kind = "DELETE", &HC4, If(kind = "UPDATE", &HC5, 0))))}
-    Program.Trace($"[{Db}] {text}")
     Using cmd = conn.CreateCommand()
       cmd.CommandText = text
       For Each p In prms.Where(Function(x) x.Name <> "")

@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (development and testing only, not SQL Server).
 ' Program.vb: listens for TDS on 127.0.0.1 (port 1433 unless told otherwise) and answers SQL Browser
 ' requests on 127.0.0.1 UDP 1434 for its instance name (CYROFEN unless told otherwise).
-'   SqlServerStandIn [--port N] [--data DIR] [--instance NAME]      (SQLSTANDIN_TRACE=1 logs statements)
+'   SqlServerStandIn [--port N] [--data DIR] [--instance NAME]
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -11,12 +11,6 @@ Imports System.Threading
 Module Program
   Private Instance As String = "CYROFEN"
   Private Port As Integer = 1433
-  Private ReadOnly Tracing As Boolean = Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") = "1"
-
-  ' With SQLSTANDIN_TRACE=1 each statement as SQLite gets it, and each attention, goes to the output.
-  Public Sub Trace(text As String)
-    If Tracing Then Console.WriteLine(DateTime.Now.ToString("HH:mm:ss.fff ") & text)
-  End Sub
 
   Sub Main(args As String())
     Dim data = "data"

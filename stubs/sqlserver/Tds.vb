@@ -211,7 +211,6 @@ Public Class TdsClient
         ElseIf runner Is Nothing Then
           Exit Do
         ElseIf type = 6 Then
-          Program.Trace("attention")
           w.Done(&HFD, &H20, 0, 0)   ' attention acknowledged
         ElseIf type = 1 OrElse type = 3 OrElse type = 14 Then
           Request(type, status, data, w)
