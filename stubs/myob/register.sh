@@ -4,37 +4,29 @@
 # "Driver={MYOAU1001};Database=<MYOBDatabase setting>;TYPE=MYOB;..." then opens a SQLite company
 # file made from schema.sql; the SQLite driver ignores MYOB's other keys.
 #
-# No root needed: the registration is an odbcinst.ini in a folder of its own, and unixODBC reads
-# it when ODBCSYSINI names that folder (which then replaces the system driver list for the
-# program). The folder is $MYOB_ODBC_DIR, by default stubs/myob/.odbc.
+# No root needed: the registration is an odbcinst.ini in stubs/myob/.odbc, and unixODBC reads it
+# when ODBCSYSINI names that folder (which then replaces the system driver list for the program).
 #
-# Usage (bash):
-#   source stubs/myob/register.sh                  registers and exports ODBCSYSINI (options
-#                                                  are not read when sourced: bash would hand
-#                                                  over the calling script's own arguments)
-#   export ODBCSYSINI=$(stubs/myob/register.sh)    registers and prints the folder
-#   stubs/myob/register.sh --create FILE           also makes the company file FILE from
-#                                                  schema.sql (an existing FILE is kept)
-#   stubs/myob/register.sh --system                also registers MYOAU1001 in the system
-#                                                  odbcinst.ini (root only), so no ODBCSYSINI
-#                                                  is needed
+# Usage:
+#   export ODBCSYSINI="$(stubs/myob/register.sh)"   registers and prints the folder
+#   stubs/myob/register.sh --create FILE            also makes the company file FILE from
+#                                                   schema.sql (an existing FILE is kept)
 
 _myob_register() {
-    local here dir lib arch create="" system="" f
+    local here dir lib arch create="" f
     here="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
-    dir="${MYOB_ODBC_DIR:-$here/.odbc}"
+    dir="$here/.odbc"
 
     while [ $# -gt 0 ]; do
         case "$1" in
             --create) create="$2"; shift 2 || { echo "register.sh: --create needs a file" >&2; return 2; } ;;
-            --system) system=1; shift ;;
             *) echo "register.sh: unknown option $1" >&2; return 2 ;;
         esac
     done
 
     # The SQLite ODBC driver's path depends on the architecture (x86_64-linux-gnu, aarch64-linux-gnu).
-    lib="${MYOB_SQLITE_ODBC:-}"
-    if [ -z "$lib" ] && command -v dpkg-architecture >/dev/null 2>&1; then
+    lib=""
+    if command -v dpkg-architecture >/dev/null 2>&1; then
         arch="$(dpkg-architecture -qDEB_HOST_MULTIARCH 2>/dev/null)"
         [ -n "$arch" ] && [ -e "/usr/lib/$arch/odbc/libsqlite3odbc.so" ] && lib="/usr/lib/$arch/odbc/libsqlite3odbc.so"
     fi
@@ -59,14 +51,6 @@ UsageCount=1
 EOF
     [ -e "$dir/odbc.ini" ] || : > "$dir/odbc.ini"
 
-    if [ -n "$system" ]; then
-        if [ "$(id -u)" = 0 ]; then
-            odbcinst -i -d -f "$dir/odbcinst.ini" >/dev/null || return 1
-        else
-            echo "register.sh: --system needs root; use ODBCSYSINI=$dir instead" >&2
-        fi
-    fi
-
     if [ -n "$create" ]; then
         if [ -e "$create" ]; then
             echo "register.sh: $create exists, kept as it is" >&2
@@ -79,14 +63,5 @@ EOF
     _myob_dir="$dir"
 }
 
-if [ "${BASH_SOURCE[0]}" != "$0" ]; then
-    # Sourced: export the folder for the program started from this shell.
-    if _myob_register; then
-        export ODBCSYSINI="$_myob_dir"
-    fi
-    unset _myob_dir
-    unset -f _myob_register
-else
-    _myob_register "$@" || exit $?
-    echo "$_myob_dir"
-fi
+_myob_register "$@" || exit $?
+echo "$_myob_dir"
