@@ -50,7 +50,6 @@ Namespace SQLDMO
     End Class
 
     Public Class NameList
-        Implements IEnumerable
         Private ReadOnly items As List(Of String)
 
         Friend Sub New(ByVal names As List(Of String))
@@ -69,10 +68,6 @@ Namespace SQLDMO
                 Return items(index - 1)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
     End Class
 
     Public Class SQLServer
@@ -120,19 +115,6 @@ Namespace SQLDMO
         Friend Sub Load(ByVal list As List(Of Database))
             items = list
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-
-        ''' <summary>The database at index 1 to Count.</summary>
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Database
-            Get
-                Return items(index - 1)
-            End Get
-        End Property
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return items.GetEnumerator()
