@@ -61,13 +61,9 @@ Namespace Infragistics.Win.UltraWinEditors
         End Sub
     End Class
 
-    ''' <summary>Arguments of UltraCombo.ItemNotInList: the text that matched no row.</summary>
+    ''' <summary>Arguments of UltraCombo.ItemNotInList, raised for typed text that matched no row.</summary>
     Public Class ValidationErrorEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal invalidText As String)
-            Me.InvalidText = invalidText
-        End Sub
-        Public ReadOnly Property InvalidText As String
     End Class
 
 End Namespace

@@ -177,7 +177,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             If SelectedIndex <> -1 Then SelectedIndex = -1
             If Text <> typed Then Text = typed
-            RaiseEvent ItemNotInList(Me, New ValidationErrorEventArgs(typed))
+            RaiseEvent ItemNotInList(Me, New ValidationErrorEventArgs())
         End Sub
 
         Public Function GetText(ByVal value As Object) As String Implements IValueList.GetText

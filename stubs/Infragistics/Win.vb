@@ -52,13 +52,6 @@ Namespace Infragistics.Win
         Right
     End Enum
 
-    Public Enum VAlign
-        [Default]
-        Top
-        Middle
-        Bottom
-    End Enum
-
     Public Enum HeaderStyle
         [Default]
         Standard
@@ -103,7 +96,6 @@ Namespace Infragistics.Win
         Public Property ForeColor As Color
         Public Property Image As Object
         Public Property TextHAlign As HAlign
-        Public Property TextVAlign As VAlign
         Public Property TextTrimming As TextTrimming
         Public ReadOnly Property FontData As New FontData
 
@@ -131,18 +123,17 @@ Namespace Infragistics.Win
             If TypeOf c Is Label Then
                 Dim l = DirectCast(c, Label)
                 If ImageValue IsNot Nothing Then l.Image = ImageValue
-                If TextHAlign <> HAlign.Default OrElse TextVAlign <> VAlign.Default Then l.TextAlign = ToContentAlignment(TextHAlign, TextVAlign)
+                If TextHAlign <> HAlign.Default Then l.TextAlign = ToContentAlignment(TextHAlign)
             ElseIf TypeOf c Is ButtonBase Then
                 Dim b = DirectCast(c, ButtonBase)
                 If ImageValue IsNot Nothing Then b.Image = ImageValue
-                If TextHAlign <> HAlign.Default OrElse TextVAlign <> VAlign.Default Then b.TextAlign = ToContentAlignment(TextHAlign, TextVAlign)
+                If TextHAlign <> HAlign.Default Then b.TextAlign = ToContentAlignment(TextHAlign)
             End If
         End Sub
 
-        Friend Shared Function ToContentAlignment(ByVal h As HAlign, ByVal v As VAlign) As ContentAlignment
-            Dim row As Integer = If(v = VAlign.Top, 0, If(v = VAlign.Bottom, 2, 1))
+        Friend Shared Function ToContentAlignment(ByVal h As HAlign) As ContentAlignment
             Dim col As Integer = If(h = HAlign.Center, 1, If(h = HAlign.Right, 2, 0))
-            Return CType(1 << (row * 4 + col), ContentAlignment)
+            Return CType(1 << (4 + col), ContentAlignment)
         End Function
 
         Friend Shared Function ToCellAlignment(ByVal h As HAlign) As DataGridViewContentAlignment
