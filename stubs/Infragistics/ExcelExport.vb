@@ -10,8 +10,6 @@ Namespace Infragistics.Win.UltraWinGrid.ExcelExport
     Public Class UltraGridExcelExporter
         Inherits Component
 
-        Public Sub New()
-        End Sub
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub

@@ -133,29 +133,21 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
 
     Public Class UltraGridBand
-        Private ReadOnly m_key As String
         Private ReadOnly m_index As Integer
 
         ''' <summary>Designer constructor: key and parent band index (-1 for the root band).</summary>
         Public Sub New(ByVal key As String, ByVal parentIndex As Integer)
-            m_key = key
             m_index = parentIndex + 1
         End Sub
 
         Friend Sub New(ByVal table As DataTable, ByVal index As Integer, ByVal settings As UltraGridOverride)
-            m_key = table.TableName
             m_index = index
             If settings IsNot Nothing Then Override = settings
             For Each dc As DataColumn In table.Columns
-                Columns.Add(New UltraGridColumn(Me, dc))
+                Columns.Add(New UltraGridColumn(dc))
             Next
         End Sub
 
-        Public ReadOnly Property Key As String
-            Get
-                Return m_key
-            End Get
-        End Property
         Public ReadOnly Property Index As Integer
             Get
                 Return m_index
@@ -199,13 +191,11 @@ Namespace Infragistics.Win.UltraWinGrid
         ''' <summary>The DataGridView column showing this column, once bound.</summary>
         Friend ViewColumn As DataGridViewColumn
 
-        Friend Sub New(ByVal band As UltraGridBand, ByVal dc As DataColumn)
-            Me.Band = band
+        Friend Sub New(ByVal dc As DataColumn)
             DataColumn = dc
             Header.Caption = dc.ColumnName
         End Sub
 
-        Public ReadOnly Property Band As UltraGridBand
         Public ReadOnly Property Key As String
             Get
                 Return DataColumn.ColumnName

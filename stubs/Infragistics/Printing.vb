@@ -41,8 +41,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Private m_lines As List(Of Line)
         Private m_next As Integer
 
-        Public Sub New()
-        End Sub
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub

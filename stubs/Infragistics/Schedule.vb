@@ -25,9 +25,7 @@ Namespace Infragistics.Win.UltraWinSchedule
     End Enum
 
     Public Class DateButtonsCollection
-        Private ReadOnly m_list As New List(Of CalendarCombo.DateButton)
         Public Sub Add(ByVal button As CalendarCombo.DateButton)
-            m_list.Add(button)
         End Sub
     End Class
 
@@ -77,8 +75,6 @@ Namespace Infragistics.Win.UltraWinSchedule
 
     Public Class UltraCalendarInfo
         Inherits Component
-        Public Sub New()
-        End Sub
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub
@@ -89,8 +85,6 @@ Namespace Infragistics.Win.UltraWinSchedule
 
     Public Class UltraCalendarLook
         Inherits Component
-        Public Sub New()
-        End Sub
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub

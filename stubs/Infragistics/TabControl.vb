@@ -56,10 +56,6 @@ Namespace Infragistics.Win.UltraWinTabControl
 
     Public Class ActiveTabChangedEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal tab As UltraTab)
-            Me.Tab = tab
-        End Sub
-        Public ReadOnly Property Tab As UltraTab
     End Class
 
     Public Class UltraTabControl
@@ -89,7 +85,7 @@ Namespace Infragistics.Win.UltraWinTabControl
                 m_active = value
                 ArrangePages()
                 Invalidate()
-                RaiseEvent ActiveTabChanged(Me, New ActiveTabChangedEventArgs(value))
+                RaiseEvent ActiveTabChanged(Me, New ActiveTabChangedEventArgs())
             End Set
         End Property
 

@@ -144,10 +144,6 @@ Namespace Infragistics.Win.UltraWinGrid
             If m_active Is Nothing OrElse m_active.Band.Index <> 1 Then ChildView.ClearSelection()
         End Sub
 
-        Private Sub MainView_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If MainView.SelectedRows.Count > 0 Then ShowChildren(MainView.SelectedRows(0).Index)
-        End Sub
-
         Private Sub ApplyViewSettings(ByVal v As DataGridView, ByVal band As Integer)
             BorderStyle = If(m_layout.BorderStyle = UIElementBorderStyle.None, BorderStyle.None, BorderStyle.FixedSingle)
             Dim o = m_layout.Override
