@@ -89,15 +89,6 @@ Namespace Infragistics.Win.UltraWinTabControl
             End Set
         End Property
 
-        Public Property SelectedTab As UltraTab
-            Get
-                Return ActiveTab
-            End Get
-            Set(ByVal value As UltraTab)
-                ActiveTab = value
-            End Set
-        End Property
-
         Friend Sub TabsAdded()
             If m_active Is Nothing AndAlso Tabs.Count > 0 Then m_active = Tabs(0)
             ArrangePages()
