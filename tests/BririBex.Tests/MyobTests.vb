@@ -149,7 +149,7 @@ Public Class MyobTests
         End While
         Assert.That(dir, [Is].Not.Null, "stubs/myob not found")
         stubDir = Path.Combine(dir.FullName, "stubs", "myob")
-        ' The start scripts export ODBCSYSINI (source stubs/myob/register.sh); without it, register here.
+        ' The start scripts export ODBCSYSINI from stubs/myob/register.sh; without it, register here.
         If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("ODBCSYSINI")) Then
             Environment.SetEnvironmentVariable("ODBCSYSINI", RunRegister(""))
         End If
@@ -254,7 +254,7 @@ Public Class MyobTests
             gPermission = "User"
             Using frm As New frmAnnualLeaveView
                 frm.Show()
-                frm.tabShow.SelectedTab = frm.tabShow.Tabs.First(Function(t) t.Key = "Pending")
+                frm.tabShow.ActiveTab = frm.tabShow.Tabs.First(Function(t) t.Key = "Pending")
                 Application.DoEvents()
                 Assert.That(pendingIDs(frm), Has.Member(approved).And.No.Member(pending))
                 ' The Pending group's "Send To" item, clicked as a user does.
