@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (development and testing only, not SQL Server).
-' Program.vb: listens for TDS on 127.0.0.1 (port 1433 unless told otherwise) and answers SQL Browser
-' requests on 127.0.0.1 UDP 1434 for its instance name (CYROFEN unless told otherwise).
-'   SqlServerStandIn [--port N] [--data DIR] [--instance NAME]
+' Program.vb: listens for TDS on 127.0.0.1 port 1433 and answers SQL Browser requests on 127.0.0.1
+' UDP 1434 for its instance name CYROFEN.
+'   SqlServerStandIn [--data DIR]
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -9,19 +9,11 @@ Imports System.Text
 Imports System.Threading
 
 Module Program
-  Private Instance As String = "CYROFEN"
-  Private Port As Integer = 1433
+  Private Const Instance As String = "CYROFEN"
+  Private Const Port As Integer = 1433
 
   Sub Main(args As String())
-    Dim data = "data"
-    For i = 0 To args.Length - 1
-      Dim value = If(i + 1 < args.Length, args(i + 1), "")
-      Select Case args(i)
-        Case "--port" : Port = Integer.Parse(value) : i += 1
-        Case "--data" : data = value : i += 1
-        Case "--instance" : Instance = value : i += 1
-      End Select
-    Next
+    Dim data = If(args.Length = 2 AndAlso args(0) = "--data", args(1), "data")
     Store.Init(Path.GetFullPath(data))
     TdsWriter.ServerName = Environment.MachineName.ToUpperInvariant() & "\" & Instance
     Dim listener As New TcpListener(IPAddress.Loopback, Port)

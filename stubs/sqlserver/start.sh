@@ -1,36 +1,30 @@
 #!/usr/bin/env bash
 # Stand-in for SQL Server (development and testing only, not SQL Server): builds the TDS server in
-# this folder when its sources changed, starts it in the background and waits for its port.
-#   start.sh [start] [DATA_DIR]   start; the databases are SQLite files in DATA_DIR
-#   start.sh stop                 stop the stand-in started from this network namespace
-# Environment: SQLSTANDIN_DATA (default: data/ beside this script), SQLSTANDIN_PORT (TCP on 127.0.0.1,
-# default 1433; SQL Browser is UDP 1434), SQLSTANDIN_INSTANCE (default CYROFEN). The server log is
-# DATA_DIR/server.log.
+# this folder when its sources changed, starts it in the background on 127.0.0.1:1433 and waits for
+# its port.
+#   start.sh [DATA_DIR]   start; the databases are SQLite files in DATA_DIR (default: data/ beside
+#                         this script), the server log is DATA_DIR/server.log
+#   start.sh stop         stop the stand-in started from this network namespace
 set -euo pipefail
 here="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
-pidfile="$here/.server-$(readlink /proc/self/ns/net | tr -dc 0-9)-${SQLSTANDIN_PORT:-1433}.pid"   # one per network namespace and port
-port="${SQLSTANDIN_PORT:-1433}"
+pidfile="$here/.server-$(readlink /proc/self/ns/net | tr -dc 0-9).pid"   # one per network namespace
 export DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 
 running() { [[ -f "$pidfile" ]] && kill -0 "$(cat "$pidfile")" 2>/dev/null; }
-port_open() { bash -c "exec 3<>/dev/tcp/127.0.0.1/$port" 2>/dev/null; }
+port_open() { bash -c "exec 3<>/dev/tcp/127.0.0.1/1433" 2>/dev/null; }
 
-cmd="${1:-start}"
-case "$cmd" in
-  stop)
-    if running; then
-      pid="$(cat "$pidfile")"; kill "$pid"
-      for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
-      kill -9 "$pid" 2>/dev/null || true
-      for _ in $(seq 50); do port_open || break; sleep 0.1; done
-      echo "SQL Server stand-in stopped"
-    fi
-    rm -f "$pidfile"; exit 0 ;;
-  start) shift || true ;;
-  *) ;;
-esac
+if [[ "${1:-}" == stop ]]; then
+  if running; then
+    pid="$(cat "$pidfile")"; kill "$pid"
+    for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+    kill -9 "$pid" 2>/dev/null || true
+    for _ in $(seq 50); do port_open || break; sleep 0.1; done
+    echo "SQL Server stand-in stopped"
+  fi
+  rm -f "$pidfile"; exit 0
+fi
 
-data="${1:-${SQLSTANDIN_DATA:-$here/data}}"
+data="${1:-$here/data}"
 mkdir -p "$data"; data="$(cd "$data" && pwd)"
 if running; then echo "SQL Server stand-in already running (pid $(cat "$pidfile"))"; exit 0; fi
 
@@ -43,15 +37,14 @@ if [[ -z "$dll" || -n "$(find "$here" -maxdepth 1 \( -name '*.vb' -o -name '*.vb
 fi
 
 for _ in $(seq 50); do port_open || break; sleep 0.1; done
-if port_open; then echo "SQL Server stand-in: port $port on 127.0.0.1 is in use" >&2; exit 1; fi
+if port_open; then echo "SQL Server stand-in: port 1433 on 127.0.0.1 is in use" >&2; exit 1; fi
 rm -f "$pidfile"
-run="echo \$\$ > '$pidfile'; exec dotnet '$dll' --port '$port' --data '$data' --instance '${SQLSTANDIN_INSTANCE:-CYROFEN}'"
-setsid bash -c "$run" >>"$data/server.log" 2>&1 </dev/null &
+setsid bash -c "echo \$\$ > '$pidfile'; exec dotnet '$dll' --data '$data'" >>"$data/server.log" 2>&1 </dev/null &
 
 for _ in $(seq 300); do
   if [[ -f "$pidfile" ]] && ! running; then break; fi
   if running && port_open && sleep 0.2 && running; then
-    echo "SQL Server stand-in running on 127.0.0.1:$port (pid $(cat "$pidfile")), data in $data"
+    echo "SQL Server stand-in running on 127.0.0.1:1433 (pid $(cat "$pidfile")), data in $data"
     exit 0
   fi
   sleep 0.1
