@@ -80,14 +80,12 @@ Public Class TerminalTests
             drv.On("frmNumericKeyBoard", Sub(f)
                                              note(f, Nothing)
                                              FormDriver.Click(f, "btnCancel")
-                                             ' Once the keypad has gone, the terminal closes with its timer stopped, so no
-                                             ' keypad opens later (a form is not closed while its dialog is up).
-                                             ui.BeginInvoke(New MethodInvoker(Sub()
-                                                                                  CType(GetType(frmUserInterface).GetProperty("tmrTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ui), Timer).Stop()
-                                                                                  ui.Close()
-                                                                              End Sub))
+                                             ui.BeginInvoke(New MethodInvoker(AddressOf ui.Close))
                                          End Sub)
             ui.ShowDialog()
+            ' The terminal re-arms its timer after each dialog, and the timer is not one of the form's
+            ' components, so it is disposed here: no keypad of this run opens in a later test.
+            CType(GetType(frmUserInterface).GetProperty("tmrTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ui), Timer).Dispose()
             ui.Dispose()
             Assert.That(drv.Pending, [Is].EqualTo(0))
         End Using
