@@ -154,6 +154,7 @@ Public Class clsMYOBInterface
         Dim dblTime As Double
         Dim dteTime As DateTime
         Dim intCount As Integer
+        Dim blnResult As Boolean = True
 
         strNote = ""
 
@@ -205,7 +206,7 @@ Public Class clsMYOBInterface
                     ' The date is always written as dd/MM/yyyy. Names have their quotes doubled
                     ' earlier; payroll and note are doubled here. strNote stays empty for every
                     ' row.
-                    strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', ' " & strFirstName & "', ' " & Replace(strPayroll, "'", "''") & "', ' " & Replace(strNote, "'", "''") & "', ' " & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
+                    strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', '" & strFirstName & "', '" & Replace(strPayroll, "'", "''") & "', '" & Replace(strNote, "'", "''") & "', '" & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
 
                     ' Each line commits in its own transaction. If a later line of the same row
                     ' fails, the earlier lines stay in the accounting file and the row is not
@@ -231,7 +232,7 @@ Public Class clsMYOBInterface
                             ' Get Configuration
                             strPayroll = ConfigurationGetMYOB("MYOBOvertimeOneTime")
 
-                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', ' " & strFirstName & "', ' " & Replace(strPayroll, "'", "''") & "', ' " & Replace(strNote, "'", "''") & "', ' " & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
+                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', '" & strFirstName & "', '" & Replace(strPayroll, "'", "''") & "', '" & Replace(strNote, "'", "''") & "', '" & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
 
                             trans = m_objOdbcConn.BeginTransaction()
                             cmd.Transaction = trans
@@ -245,7 +246,7 @@ Public Class clsMYOBInterface
                             ' Get Configuration
                             strPayroll = ConfigurationGetMYOB("MYOBOvertimeTwoTime")
 
-                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', ' " & strFirstName & "', ' " & Replace(strPayroll, "'", "''") & "', ' " & Replace(strNote, "'", "''") & "', ' " & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
+                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', '" & strFirstName & "', '" & Replace(strPayroll, "'", "''") & "', '" & Replace(strNote, "'", "''") & "', '" & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
 
                             trans = m_objOdbcConn.BeginTransaction()
                             cmd.Transaction = trans
@@ -260,7 +261,7 @@ Public Class clsMYOBInterface
                             ' Get Configuration
                             strPayroll = ConfigurationGetMYOB("MYOBSickLeave")
 
-                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', ' " & strFirstName & "', ' " & Replace(strPayroll, "'", "''") & "', ' " & Replace(strNote, "'", "''") & "', ' " & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
+                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', '" & strFirstName & "', '" & Replace(strPayroll, "'", "''") & "', '" & Replace(strNote, "'", "''") & "', '" & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
 
                             trans = m_objOdbcConn.BeginTransaction()
                             cmd.Transaction = trans
@@ -275,7 +276,7 @@ Public Class clsMYOBInterface
                             ' Get Configuration
                             strPayroll = ConfigurationGetMYOB("MYOBAnnualLeave")
 
-                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', ' " & strFirstName & "', ' " & Replace(strPayroll, "'", "''") & "', ' " & Replace(strNote, "'", "''") & "', ' " & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
+                            strCommand = "INSERT INTO Import_Timesheets (EmpCoLastName, EmpFirstName, PayrollCategory, Notes, TimesheetDate, Units) VALUES ('" & strLastName & "', '" & strFirstName & "', '" & Replace(strPayroll, "'", "''") & "', '" & Replace(strNote, "'", "''") & "', '" & Format(dteTime, "dd/MM/yyyy") & "',  " & dblTime / 60 & " )"
 
                             trans = m_objOdbcConn.BeginTransaction()
                             cmd.Transaction = trans
@@ -292,12 +293,15 @@ SkipSickBank:
 
                 Catch exOdbc As Odbc.OdbcException
                     ' Rollback the Transaction
-                    trans.Rollback()
+                    If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+                    strError = exOdbc.Message
+                    blnResult = False
                 End Try
 
 
             Next
 
+            Return blnResult
 
         Catch exOdbc As Odbc.OdbcException
             ' Rollback the Transaction
@@ -308,6 +312,7 @@ SkipSickBank:
             Throw New MyException(strError)
         Catch ex As Exception
             strError = ex.Message
+            Return False
         Finally
             ' Disconnect from MYOB
             DisconnectMYOB(strErr)
@@ -374,7 +379,7 @@ SkipSickBank:
 
         ' A configured executable path gives a read-write connection. Without it, the connection
         ' is read-only, so imports need the executable setting.
-        If strMYOBExecutable.Length > 0 Then
+        If Not String.IsNullOrEmpty(strMYOBExecutable) Then
             strConn = "Driver={MYOAU1001};Database=" & strMYOBDatabase & _
                     ";TYPE=MYOB;UID=" & strMYOBUserName & ";PWD=" & strMYOBPassword & ";KEY=" & strMYOBKEY & _
                     ";ACCESS_TYPE=READ_WRITE;HOST_EXE_PATH=" & strMYOBExecutable & _
