@@ -1,7 +1,7 @@
 Public Class frmAnnouncementAddEdit
 
     ''' <summary>
-    ''' Any load failure is swallowed and leaves the combo unbound.
+    ''' Any load failure is reported to the user and leaves the combo unbound.
     ''' </summary>
     Private Sub PopulateCombo()
         Dim db As New clsApplicationDatabaseFunctions
@@ -12,6 +12,7 @@ Public Class frmAnnouncementAddEdit
             cmbContacts.DisplayMember = "Name"
             cmbContacts.DataBind()
         Catch ex As Exception
+            MessageBox.Show("The contact list could not be loaded: " & ex.Message, "Error - Load Contacts", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -73,11 +74,11 @@ Public Class frmAnnouncementAddEdit
 
             End Select
 
-            ' Both Save and Cancel close the dialog, but if SaveData throws, the exception is
-            ' swallowed and the dialog stays open.
+            ' Both Save and Cancel close the dialog, but if SaveData throws, the error is
+            ' shown and the dialog stays open.
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show("The announcement could not be saved: " & ex.Message, "Error - Save Announcement", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
