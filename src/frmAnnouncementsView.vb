@@ -45,6 +45,7 @@ Public Class frmAnnouncementsView
             dg.DataSource = ds
             dg.DataBind()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub dg_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles dg.InitializeLayout
@@ -84,12 +85,14 @@ Public Class frmAnnouncementsView
                     gMessageID = 0
                     frm = New frmAnnouncementAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
 
                 Case "Edit"
                     gMessageID = dg.ActiveRow.Cells("AnnouncementID").Value
 
                     frm = New frmAnnouncementAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
 
 
                 Case "Cancel"
@@ -111,6 +114,7 @@ Public Class frmAnnouncementsView
             ' changes.
             Call PopulateDataGrid()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
