@@ -55,7 +55,7 @@ Public Class frmAnnualLeaveView
             dg.DataSource = DsRecord
             dg.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show("Error Loading Leave Requests: " & ex.Message)
         End Try
     End Sub
 
@@ -161,32 +161,37 @@ Public Class frmAnnualLeaveView
                     gLeaveID = dg.ActiveRow.Cells("LeaveID").Value
                     frm = New frmLeaveAddEdit(True)
                     frm.ShowDialog()
+                    frm.Dispose()
                     gLeaveID = 0
                 Case "Reject"
                     gLeaveID = dg.ActiveRow.Cells("LeaveID").Value
                     frm = New frmLeaveAddEdit(False)
                     frm.ShowDialog()
+                    frm.Dispose()
                     gLeaveID = 0
                 Case "Print"
 
                 Case "Send To"
                     Dim waitForm As New frmWait("")
                     waitForm.Show()
-                    Application.DoEvents()
-                    ' This must match the PopulateGrid query. The export reloads the rows instead
-                    ' of reading dgPending, so the two WHERE clauses have to stay in step.
-                    Dim Sql As String = "SELECT tLeave.LeaveID AS ID, xContacts.ContactLastName AS EmpCoLastName, xContacts.ContactFirstName AS EmpFirstName, " _
-                            & "tAbsentType.AbsentTypeDescription AS PayrollCategory, tLeave.LeaveResponseNote AS Note, tLeave.LeaveStartDate AS TimesheetDate, " _
-                            & "tLeave.LeaveTotalHours AS Normal FROM tLeave INNER JOIN xContacts ON tLeave.ContactID = xContacts.ContactID INNER JOIN " _
-                            & "tAbsentType ON tLeave.AbsentTypeID = tAbsentType.AbsentTypeID WHERE(tLeave.LeaveIsSentToMYOB = 0) And (tLeave.LeaveIsApprove = 1) " _
-                            & "And (tLeave.LeaveIsRejected = 0) ORDER BY tLeave.LeaveID"
-                    ds = returnSQLDataset(Sql, "tLeave", "")
-                    ' ImportTimeSheets is not called when nothing is pending.
-                    If ds.Tables(0).Rows.Count > 0 Then
-                        d.ImportTimeSheets(ds, Empfile)
-                    End If
-                    System.Threading.Thread.Sleep(500)
-                    waitForm.Close()
+                    Try
+                        Application.DoEvents()
+                        ' This must match the PopulateGrid query. The export reloads the rows instead
+                        ' of reading dgPending, so the two WHERE clauses have to stay in step.
+                        Dim Sql As String = "SELECT tLeave.LeaveID AS ID, xContacts.ContactLastName AS EmpCoLastName, xContacts.ContactFirstName AS EmpFirstName, " _
+                                & "tAbsentType.AbsentTypeDescription AS PayrollCategory, tLeave.LeaveResponseNote AS Note, tLeave.LeaveStartDate AS TimesheetDate, " _
+                                & "tLeave.LeaveTotalHours AS Normal FROM tLeave INNER JOIN xContacts ON tLeave.ContactID = xContacts.ContactID INNER JOIN " _
+                                & "tAbsentType ON tLeave.AbsentTypeID = tAbsentType.AbsentTypeID WHERE(tLeave.LeaveIsSentToMYOB = 0) And (tLeave.LeaveIsApprove = 1) " _
+                                & "And (tLeave.LeaveIsRejected = 0) ORDER BY tLeave.LeaveID"
+                        ds = returnSQLDataset(Sql, "tLeave", "")
+                        ' ImportTimeSheets is not called when nothing is pending.
+                        If ds.Tables(0).Rows.Count > 0 Then
+                            d.ImportTimeSheets(ds, Empfile)
+                        End If
+                        System.Threading.Thread.Sleep(500)
+                    Finally
+                        waitForm.Close()
+                    End Try
                     ' Exit Sub skips the request-grid refresh below; after an export only the
                     ' pending grid is reloaded.
                     PopulateGrid()
@@ -196,7 +201,7 @@ Public Class frmAnnualLeaveView
             ' whose status changed drop out of the current filter.
             PopulateDataGrid()
         Catch ex As Exception
-
+            MessageBox.Show("Error Processing Leave Action: " & ex.Message)
         End Try
     End Sub
 
