@@ -72,11 +72,11 @@ Public Class frmBookingLeave
 
         Try
             dtStartDate.Value = Now
-            ' The default span is 8:00 AM to 5:00 PM today, and any parse error is ignored.
-            dtStartTime.Value = Format(Now, "dd/MM/yyyy") & " " & Format(CDate("8:00:00 AM"), "hh:mm:ss tt")
+            ' The default span is 8:00 AM to 5:00 PM today.
+            dtStartTime.Value = Today.AddHours(8)
 
             dtEndDate.Value = Now
-            dtEndTime.Value = Format(Now, "dd/MM/yyyy") & " " & Format(CDate("5:00:00 PM"), "hh:mm:ss tt")
+            dtEndTime.Value = Today.AddHours(17)
 
         Catch ex As Exception
 
@@ -127,7 +127,7 @@ Public Class frmBookingLeave
       
     End Sub
     ''' <summary>
-    ''' Returns the new tLeave ID. It returns 0 when validation fails or any error is swallowed, so
+    ''' Returns the new tLeave ID. It returns 0 when validation fails or any error is reported, so
     ''' the caller closes the form only on a positive result.
     ''' </summary>
     Private Function SaveData() As Long
@@ -144,13 +144,13 @@ Public Class frmBookingLeave
                 ' All day covers the start date from midnight to 23:59:59 on the end date. For
                 ' example, a request from the 3rd to the 4th is stored as 3rd 00:00:00 to 4th
                 ' 23:59:59.
-                StartDate = Format(dtStartDate.Value, "dd/MM/yyyy")
-                EndDate = Format(dtEndDate.Value, "dd/MM/yyyy") & " " & Format(CDate("11:59:59 PM"), "HH:mm:ss")
+                StartDate = CDate(dtStartDate.Value).Date
+                EndDate = CDate(dtEndDate.Value).Date.AddDays(1).AddSeconds(-1)
             Else
                 ' The date part comes from the calendar combo and the time part from the time
                 ' picker, so both controls must hold valid values.
-                StartDate = Format(dtStartDate.Value, "dd/MM/yyyy") & " " & Format(dtStartTime.Value, "HH:mm:ss")
-                EndDate = Format(dtEndDate.Value, "dd/MM/yyyy") & " " & Format(dtEndTime.Value, "HH:mm:ss")
+                StartDate = CDate(dtStartDate.Value).Date.Add(CDate(dtStartTime.Value).TimeOfDay)
+                EndDate = CDate(dtEndDate.Value).Date.Add(CDate(dtEndTime.Value).TimeOfDay)
 
             End If
 
@@ -172,7 +172,7 @@ Public Class frmBookingLeave
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error - save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Return retID
