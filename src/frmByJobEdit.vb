@@ -3,7 +3,7 @@ Public Class frmByJobEdit
 
     ''' <summary>
     ''' Loads the clock-in and clock-out records for the timesheet entry in gJobTimeSheetID. Any
-    ''' failure is swallowed, so the grid keeps whatever it showed before.
+    ''' failure is reported to the user, and the grid keeps whatever it showed before.
     ''' </summary>
     Private Sub PopulateGrid()
         Dim ds As DataSet
@@ -81,6 +81,7 @@ Public Class frmByJobEdit
             dg.DataSource = ds
             dg.DataBind()
         Catch ex As Exception
+            MessageBox.Show("The records could not be loaded: " & ex.Message, "Load Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -127,12 +128,14 @@ Public Class frmByJobEdit
                     gTransactionID = 0
                     Dim frm As New frmTransactionAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                     gTransactionID = 0
 
                 Case "Edit"
                     gTransactionID = dg.ActiveRow.Cells("TransactionID").Value
                     Dim frm As New frmTransactionAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                     gTransactionID = 0
 
                 Case "Delete"
@@ -161,6 +164,8 @@ Public Class frmByJobEdit
             Application.DoEvents()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MessageBox.Show("The action could not be completed: " & ex.Message, "Action Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
