@@ -22,7 +22,7 @@ Public Class frmByJobSummaryView
 
     Private Sub PopulateDataGrid()
         Dim ds As New DataSet("Summary")
-        ' Any failure while loading is swallowed, and the grid keeps whatever it showed before.
+        ' Any failure while loading is reported, and the grid keeps whatever it showed before.
         Try
             ' This returns every active job with a non-NULL JobCode. The two OR branches cover
             ' jobs with and without a company, because LIKE '%' never matches NULL. The name, job
@@ -68,15 +68,15 @@ Public Class frmByJobSummaryView
             ds.Tables.Add(dsJobs.Tables(0).Copy)
             ds.Tables.Add(dsTime.Tables(0).Copy)
 
-            ' The relation makes the time rows band 1 under each job. By default it also adds
-            ' constraints: JobID must be unique in the jobs table, and every time row's JobID must
-            ' exist there. If either fails, Add throws and the grid keeps its old data.
-            Dim rel As New System.Data.DataRelation("Summary", ds.Tables(0).Columns("JobID"), ds.Tables(1).Columns("JobID"))
+            ' The relation makes the time rows band 1 under each job. It is created without
+            ' constraints, so a time row whose job is not in the jobs table (such as an inactive
+            ' job) does not make Add throw; that row has no parent and is not shown.
+            Dim rel As New System.Data.DataRelation("Summary", ds.Tables(0).Columns("JobID"), ds.Tables(1).Columns("JobID"), False)
             ds.Relations.Add(rel)
             dg.DataSource = ds
             dg.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error Loading Jobs", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -304,9 +304,11 @@ Public Class frmByJobSummaryView
             ' dialog show up.
             PopulateDataGrid()
         Catch ex As Exception
-            ' Only the missing-column case gets a message. Every other error is dropped.
+            ' The missing-column case gets a selection prompt. Every other error is shown as is.
             If InStr(ex.Message, "Key not found") Then
                 MessageBox.Show("Please select a daily entry to edit", "Error Select Job", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Else
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End If
         End Try
 
@@ -330,6 +332,7 @@ Public Class frmByJobSummaryView
         Catch ioEx As System.IO.IOException
             If ioEx.Message.Contains("it is being used by another process.") Then
             End If
+            MsgBox(ioEx.Message, MsgBoxStyle.OkOnly)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
         End Try
