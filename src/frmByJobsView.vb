@@ -24,8 +24,8 @@ Public Class frmByJobsView
     End Sub
     '//////////////////////////////////////////////////////////////////////////////////
     Private Sub PopulateDataGrid()
-        ' Any failure while querying or binding is swallowed, so the grid keeps whatever it showed
-        ' before.
+        ' Any failure while querying or binding is shown as a message, and the grid keeps whatever
+        ' it showed before.
         Try
             Dim sql As String = ""
             Dim ds As DataSet
@@ -48,6 +48,7 @@ Public Class frmByJobsView
             dg.DataSource = ds
             dg.DataBind()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -138,11 +139,12 @@ Public Class frmByJobsView
             Select Case e.Item.Key
                 Case "Edit"
                     ' The chosen ID is passed to the edit form through gJobTimeSheetID. With no
-                    ' active row the exception is swallowed, so the edit form does not open and
+                    ' active row the error is shown as a message, the edit form does not open and
                     ' the reload is skipped.
                     gJobTimeSheetID = CLng(dg.ActiveRow.Cells("JobTimeSheetID").Value)
-                    Dim frm As New frmByJobEdit
-                    frm.ShowDialog()
+                    Using frm As New frmByJobEdit
+                        frm.ShowDialog()
+                    End Using
                 Case "Print"
                     UltraPrintPreviewDialog1.ShowDialog(Me)
                 Case "Excel"
@@ -159,6 +161,7 @@ Public Class frmByJobsView
             ' the dialog show up.
             PopulateDataGrid()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -178,8 +181,9 @@ Public Class frmByJobsView
         Try
             UltraGridExcelExporter1.Export(Me.dg, FileName)
         Catch ioEX As System.IO.IOException
-            ' If the file is in use the export stops without a message. Other IO errors are
-            ' dropped as well, and all remaining errors are shown.
+            ' IO errors, including a file in use, stop the export with a message, and all
+            ' remaining errors are shown.
+            MsgBox(ioEX.Message)
             If (ioEX.Message.Contains("it is being used by another process.")) Then
                 Exit Sub
             End If
