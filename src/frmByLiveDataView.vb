@@ -90,7 +90,7 @@ Public Class frmByLiveDataView
         ' print landscape
         e.PrintDocument.DefaultPageSettings.Landscape = True
 
-        e.DefaultLogicalPageLayoutInfo.PageHeader = "By Weekly View"
+        e.DefaultLogicalPageLayoutInfo.PageHeader = "By Live Data View"
         e.DefaultLogicalPageLayoutInfo.PageHeaderHeight = 40
         e.DefaultLogicalPageLayoutInfo.PageHeaderAppearance.FontData.Bold = DefaultableBoolean.True '<- use a bit more bold
         e.DefaultLogicalPageLayoutInfo.PageHeaderAppearance.TextHAlign = HAlign.Center
@@ -129,6 +129,7 @@ Public Class frmByLiveDataView
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Print Preview", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
