@@ -178,16 +178,16 @@ Public Class frmByWeeklyView
         Dim id As Int64 = 1
         Dim clsTimeAttendance As New clsTimeAndattendanceSystem
 
-        dEndDate = dtDate.Value.AddDays(6)
+        dEndDate = dtDate.Value.AddDays(7)
         ' The result of ConfigurationGetDayStartTime is joined after the date text and the whole
         ' string is converted to DateTime, so it must be text that parses as a time of day, or the
         ' conversion throws before the Try below is entered.
         dDayStartTime = Format(dEndDate, "yyyy-MM-dd") & " " & clsTimeAttendance.ConfigurationGetDayStartTime()
         ' The window opens one second after the configured day start on the chosen day and closes
-        ' at the day start six days later, both ends inclusive in the BETWEEN below. With a day
-        ' start of 06:00:00 it runs from 06:00:01 on day one to 06:00:00 on day seven, so a sheet
+        ' at the day start seven days later, both ends inclusive in the BETWEEN below. With a day
+        ' start of 06:00:00 it runs from 06:00:01 on day one to 06:00:00 on day eight, so a sheet
         ' starting exactly at 06:00:00 on day one is left out and one starting exactly then on day
-        ' seven is kept.
+        ' eight is kept.
         dEndDate = Format(dtDate.Value, "yyyy-MM-dd") & " " & Format(dDayStartTime.AddSeconds(1), "HH:mm:ss")
 
         dStartDate = dEndDate
@@ -217,12 +217,11 @@ Public Class frmByWeeklyView
                     Else
                         paymentTypeID = 0
                     End If
-                    ' Formatting to date-only text and converting back drops the time, so DateDiff
-                    ' counts calendar days rather than 24-hour spans: a sheet starting at 01:00 on
-                    ' the day after the chosen date gives 1. The round trip relies on the current
-                    ' culture reading dd/MM/yyyy.
-                    Dim adate As Date = Format(dtDate.Value, "dd/MM/yyyy")
-                    Dim bdate As Date = Format(dsTimeSheet.Tables(0).Rows(iindex).Item("Start"), "dd/MM/yyyy")
+                    ' Taking only the date part drops the time, so DateDiff counts calendar days
+                    ' rather than 24-hour spans: a sheet starting at 01:00 on the day after the
+                    ' chosen date gives 1.
+                    Dim adate As Date = dtDate.Value.Date
+                    Dim bdate As Date = CDate(dsTimeSheet.Tables(0).Rows(iindex).Item("Start")).Date
 
                     ' The offset from the chosen date, 0 to 6, picks the slot; the SUN to SAT
                     ' variables are only slots day1 to day7 and need not match real weekdays. An
@@ -232,87 +231,73 @@ Public Class frmByWeeklyView
                         Case 0
                             ' Normal, Half, Two, Break and Other are converted without a DBNull
                             ' check, so a NULL in any of them throws into the Catch below. Only OT
-                            ' is mapped from NULL to 0.
-                            dblSUN = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblSUNHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblSUNTwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblSUNOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblSUNOT = 0.0
-                            Else
-                                dblSUNOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            ' skips a NULL, which adds nothing.
+                            dblSUN += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblSUNHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblSUNTwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblSUNOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblSUNOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
 
                         Case 1
-                            dblMON = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblMONHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblMONTwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblMONBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblMONOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblMONOT = 0.0
-                            Else
-                                dblMONOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            dblMON += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblMONHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblMONTwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblMONBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblMONOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblMONOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                         Case 2
-                            dblTUE = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblTUEHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblTUETwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblTUEBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblTUEOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblTUEOT = 0.0
-                            Else
-                                dblTUEOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            dblTUE += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblTUEHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblTUETwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblTUEBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblTUEOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblTUEOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                         Case 3
-                            dblWED = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblWEDHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblWEDTwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblWEDBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblWEDOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            dblWED += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblWEDHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblWEDTwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblWEDBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblWEDOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
 
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblWEDOT = 0.0
-                            Else
-                                dblWEDOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblWEDOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                         Case 4
-                            dblTHU = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblTHUHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblTHUTwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblTHUBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblTHUOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            dblTHU += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblTHUHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblTHUTwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblTHUBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblTHUOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
 
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblTHUOT = 0.0
-                            Else
-                                dblTHUOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblTHUOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                         Case 5
-                            dblFRI = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblFRIHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblFRITwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblFRIBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblFRIOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            dblFRI += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblFRIHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblFRITwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblFRIBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblFRIOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
 
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblFRIOT = 0.0
-                            Else
-                                dblFRIOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblFRIOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                         Case 6
-                            dblSAT = dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
-                            dblSATHalf = dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
-                            dblSATTwo = dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
-                            dblSATBreak = dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
-                            dblSATOther = dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
+                            dblSAT += dsTimeSheet.Tables(0).Rows(iindex).Item("Normal")
+                            dblSATHalf += dsTimeSheet.Tables(0).Rows(iindex).Item("Half")
+                            dblSATTwo += dsTimeSheet.Tables(0).Rows(iindex).Item("Two")
+                            dblSATBreak += dsTimeSheet.Tables(0).Rows(iindex).Item("Break")
+                            dblSATOther += dsTimeSheet.Tables(0).Rows(iindex).Item("Other")
 
-                            If IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
-                                dblSATOT = 0.0
-                            Else
-                                dblSATOT = dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
+                            If Not IsDBNull(dsTimeSheet.Tables(0).Rows(iindex).Item("OT")) Then
+                                dblSATOT += dsTimeSheet.Tables(0).Rows(iindex).Item("OT")
                             End If
                     End Select
 
@@ -718,7 +703,7 @@ Public Class frmByWeeklyView
         Dim filePath As String
         filePath = strFileName
 
-        ' Any IOException, including one for a file held open elsewhere, ends the export without a
+        ' Any IOException, including one for a file held open elsewhere, ends the export with its
         ' message; other failures show the full exception text.
         Try
 
@@ -728,6 +713,7 @@ Public Class frmByWeeklyView
         Catch io As System.IO.IOException
             If (io.Message.Contains("it is being used by another process.")) Then
             End If
+            MsgBox(io.Message)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
