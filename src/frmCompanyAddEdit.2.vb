@@ -7,8 +7,8 @@ Partial Public Class frmCompanyAddEdit
     ''' in whatever order the database returns them.
     ''' </summary>
     Private Sub PopulateTypeCombo()
-        ' Any exception from the query or the binding is caught and dropped, so the list may stay
-        ' empty and the caller gets no signal.
+        ' Any exception from the query or the binding is caught and shown to the user, so the list
+        ' may stay empty.
         Try
 
             Dim ds As DataSet
@@ -33,7 +33,7 @@ Partial Public Class frmCompanyAddEdit
             cmbType.DataBind()
 
         Catch ex As Exception
-
+            MessageBox.Show("Could not load company types: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class frmCompanyAddEdit
             cmbShippingCountry.DataBind()
 
         Catch ex As Exception
-
+            MessageBox.Show("Could not load countries: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
