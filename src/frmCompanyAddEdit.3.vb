@@ -44,7 +44,7 @@ Partial Public Class frmCompanyAddEdit
             cmbShippingSuburb.DataBind()
 
         Catch ex As Exception
-
+            MessageBox.Show("Error loading suburbs: " & ex.Message, "Error - Suburbs", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class frmCompanyAddEdit
 
 
         Catch ex As Exception
-
+            MessageBox.Show("Error loading states: " & ex.Message, "Error - States", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -167,7 +167,7 @@ Partial Public Class frmCompanyAddEdit
 
 
         Catch ex As Exception
-
+            MessageBox.Show("Error loading postcodes: " & ex.Message, "Error - Postcodes", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -369,7 +369,7 @@ Partial Public Class frmCompanyAddEdit
             dg.DataBind()
 
         Catch ex As Exception
-
+            MessageBox.Show("Error loading contacts: " & ex.Message, "Error - Contacts", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -432,8 +432,9 @@ Partial Public Class frmCompanyAddEdit
                                            "CompanyWebsite = '" & Replace(txtWebSite.Text, "'", "''") & "' " & _
                                 "WHERE (CompanyID = " & gCompanyID & ")"
 
-            If nonquerySQL(strSQL) = 1 Then
-
+            If nonquerySQL(strSQL) <> 1 Then
+                MessageBox.Show("Error, company could not be saved", "Error - Company Save", MessageBoxButtons.OK)
+                Exit Sub
             End If
 
         ElseIf lngID > 0 Then
@@ -456,8 +457,9 @@ Partial Public Class frmCompanyAddEdit
                                            "CompanyWebsite = '" & Replace(txtWebSite.Text, "'", "''") & "' " & _
                                 "WHERE (CompanyID = " & gCompanyID & ")"
 
-            If nonquerySQL(strSQL) = 1 Then
-
+            If nonquerySQL(strSQL) <> 1 Then
+                MessageBox.Show("Error, company could not be saved", "Error - Company Save", MessageBoxButtons.OK)
+                Exit Sub
             End If
 
         ElseIf cmbType.Value > 0 Then
@@ -482,6 +484,9 @@ Partial Public Class frmCompanyAddEdit
             ' on gCompanyID, so the new addresses attach to the new company.
             If lngID > 0 Then
                 gCompanyID = lngID
+            Else
+                MessageBox.Show("Error, company could not be saved", "Error - Company Save", MessageBoxButtons.OK)
+                Exit Sub
             End If
 
         Else
@@ -544,7 +549,7 @@ Partial Public Class frmCompanyAddEdit
 
 
         ' The second explorer group and second tab are enabled only after a save gets past the
-        ' company step. Both early Exit Sub paths leave them as they were.
+        ' company step. Every early Exit Sub path leaves them as they were.
         UltraExplorerBar1.Groups(1).Enabled = True
 
         tabCompany.Tabs(1).Enabled = True
