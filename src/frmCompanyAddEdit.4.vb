@@ -83,7 +83,7 @@ Partial Public Class frmCompanyAddEdit
                 ' does not depend on regional settings.
                 strQuery = "SELECT CompanyID " & _
                      "FROM xCompanies " & _
-                     "WHERE (CompanyName LIKE '" & txtName.Text.Replace("'", "''") & "') AND (CompanyTypeID = " & CLng(cmbType.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
+                     "WHERE (CompanyName = '" & txtName.Text.Replace("'", "''") & "') AND (CompanyTypeID = " & CLng(cmbType.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                 tblCompany = returnSQLDataset(strQuery, "xCompanies", "")
 
@@ -127,8 +127,8 @@ Partial Public Class frmCompanyAddEdit
                 ' creation still holds.
                 cmbType.Enabled = False
                 chkIsActive.Checked = rstData.Tables(0).Rows(0)("CompanyIsActive")
-                txtWebSite.Text = rstData.Tables(0).Rows(0)("CompanyWebsite")
-                txtNote.Text = rstData.Tables(0).Rows(0)("CompanyNote")
+                txtWebSite.Text = rstData.Tables(0).Rows(0)("CompanyWebsite").ToString()
+                txtNote.Text = rstData.Tables(0).Rows(0)("CompanyNote").ToString()
 
             End If
 
