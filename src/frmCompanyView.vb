@@ -32,6 +32,7 @@ Public Class frmCompanyView
             cmbType.DisplayMember = "CompanyTypeName"
             cmbType.DataBind()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -58,13 +59,14 @@ Public Class frmCompanyView
             ' Both filters are prefix matches, so empty text matches every row. Doubled quotes let
             ' names containing apostrophes match literally. Rows sort by type name, then by
             ' company name.
-            Dim strSQL As String = "SELECT xCompanies.CompanyID, xCompanyTypes.CompanyTypeName, xCompanies.CompanyCode, xCompanies.CompanyName, xCompanies.CompanyWebsite FROM xCompanies INNER JOIN xCompanyTypes ON xCompanies.CompanyTypeID = xCompanyTypes.CompanyTypeID WHERE(xCompanies.CompanyIsActive = 1) AND (xCompanyTypes.CompanyTypeName LIKE N'" & Replace(cmbType.Text, "'", "''") & "%') AND (xCompanies.CompanyName LIKE '" & Replace(txtName.Text, "'", "''") & "%') ORDER BY xCompanyTypes.CompanyTypeName, xCompanies.CompanyName"
+            Dim strSQL As String = "SELECT xCompanies.CompanyID, xCompanyTypes.CompanyTypeName, xCompanies.CompanyCode, xCompanies.CompanyName, xCompanies.CompanyWebsite FROM xCompanies INNER JOIN xCompanyTypes ON xCompanies.CompanyTypeID = xCompanyTypes.CompanyTypeID WHERE(xCompanies.CompanyIsActive = " & iActive & ") AND (xCompanyTypes.CompanyTypeName LIKE N'" & Replace(cmbType.Text, "'", "''") & "%') AND (xCompanies.CompanyName LIKE N'" & Replace(txtName.Text, "'", "''") & "%') ORDER BY xCompanyTypes.CompanyTypeName, xCompanies.CompanyName"
 
             Dim dsData As DataSet = returnSQLDataset(strSQL, "xCompanies", "")
 
             dg.DataSource = dsData
             dg.DataBind()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -118,6 +120,7 @@ Public Class frmCompanyView
                     gCompanyID = 0
                     frm = New frmCompanyAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
 
                 Case "Edit"
                     ' With no active row this throws, the catch swallows it, and the grid is not
@@ -126,6 +129,7 @@ Public Class frmCompanyView
                         gCompanyID = CLng(.Cells("CompanyID").Value)
                         frm = New frmCompanyAddEdit
                         frm.ShowDialog()
+                        frm.Dispose()
                     End With
 
                 Case Else
