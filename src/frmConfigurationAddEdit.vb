@@ -20,7 +20,8 @@ Public Class frmConfigurationAddEdit
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
 
     End Sub
