@@ -31,7 +31,7 @@ Public Class frmConfigurationView
 
 #Region "methods"
     Private Sub PopulateDataGrid()
-        ' Any failure is swallowed and the grid keeps whatever it showed before.
+        ' Any failure is reported to the user and the grid keeps whatever it showed before.
         Try
             Dim ds As Data.DataSet
 
@@ -43,7 +43,7 @@ Public Class frmConfigurationView
             Me.dg.DataSource = ds
             Me.dg.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
@@ -86,6 +86,7 @@ Public Class frmConfigurationView
                     ' ShowDialog blocks, so the refresh below runs only after the edit dialog
                     ' closes.
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case "Cancel"
                     Me.Close()
                 Case Else
