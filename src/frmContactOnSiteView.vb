@@ -11,7 +11,7 @@ Public Class frmContactOnSiteView
             dg.DataSource = dsGrid
             dg.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show("The on-site contact list could not be loaded." & vbCrLf & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
