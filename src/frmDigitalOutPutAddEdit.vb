@@ -149,6 +149,7 @@ Public Class frmDigitalOutPutAddEdit
             strSQL = "UPDATE tDigitalOutput SET TriggerName = '" & Replace(strDeviceName, "'", "''") & "', TriggerState = 0, TriggerIsActive = " & Math.Abs(CInt(blnIsActive)) & ", TriggerOrder = " & intOrder & " WHERE(TriggerID = " & lngID & ")"
             nonquerySQL(strSQL)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Save Device", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -175,7 +176,7 @@ Public Class frmDigitalOutPutAddEdit
             End Select
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Digital Output", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -185,6 +186,7 @@ Public Class frmDigitalOutPutAddEdit
         ' Add passes 0 where Edit passes the selected timer's ID.
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice1ID, 0)
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
         ' Repopulate so the grid shows what the dialog stored.
         PopulateForm()
 
@@ -206,6 +208,7 @@ Public Class frmDigitalOutPutAddEdit
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice1ID, gTriggerTimerID)
 
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
 
         PopulateForm()
 
@@ -236,6 +239,7 @@ Public Class frmDigitalOutPutAddEdit
 
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice2ID, 0)
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
         PopulateForm()
 
     End Sub
@@ -252,6 +256,7 @@ Public Class frmDigitalOutPutAddEdit
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice2ID, gTriggerTimerID)
 
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
 
         PopulateForm()
 
@@ -277,6 +282,7 @@ Public Class frmDigitalOutPutAddEdit
 
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice3ID, 0)
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
         PopulateForm()
 
     End Sub
@@ -293,6 +299,7 @@ Public Class frmDigitalOutPutAddEdit
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice3ID, gTriggerTimerID)
 
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
 
         PopulateForm()
 
@@ -318,6 +325,7 @@ Public Class frmDigitalOutPutAddEdit
 
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice4ID, 0)
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
         PopulateForm()
 
     End Sub
@@ -334,6 +342,7 @@ Public Class frmDigitalOutPutAddEdit
         Dim frmAddEdit As New frmDigitalOutPutTimerAddEdit(lngDevice4ID, gTriggerTimerID)
 
         frmAddEdit.ShowDialog()
+        frmAddEdit.Dispose()
 
         PopulateForm()
 
