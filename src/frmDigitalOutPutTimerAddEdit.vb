@@ -56,8 +56,9 @@ Public Class frmDigitalOutPutTimerAddEdit
             End If
 
         Catch ex As Exception
-            ' Ignore
             ds = Nothing
+            MessageBox.Show("The timer could not be loaded: " & ex.Message, "Load Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         End Try
 
     End Sub
@@ -113,7 +114,7 @@ Public Class frmDigitalOutPutTimerAddEdit
             End Select
 
         Catch ex As Exception
-
+            MessageBox.Show("The timer could not be saved: " & ex.Message, "Save Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
 
     End Sub
