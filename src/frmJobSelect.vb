@@ -40,6 +40,7 @@ Public Class frmJobSelect
             dg.DataBind()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
 
         End Try
@@ -91,8 +92,10 @@ Public Class frmJobSelect
         gKeyBoardResult = ""
         Dim frm As New frmAlphaKeyBoard
         frm.ShowDialog()
+        frm.Dispose()
         If String.IsNullOrEmpty(gKeyBoardResult) = False Then
             txtJobNo.Text = gKeyBoardResult
+            gKeyBoardResult = ""
             PopulateDataGrid()
         End If
 
