@@ -207,7 +207,7 @@ Public Class frmLeaveAddEdit
                 cmbAbsentType.Value = ds.Tables(0).Rows(0).Item("AbsentTypeID")
                 txtStartDate.Text = CStr(ds.Tables(0).Rows(0).Item("LeaveStartDate"))
                 txtEndDate.Text = CStr(ds.Tables(0).Rows(0).Item("LeaveEndDate"))
-                txtNote.Text = CType(ds.Tables(0).Rows(0).Item("LeaveResponseNote"), String)
+                txtNote.Text = ds.Tables(0).Rows(0).Item("LeaveResponseNote").ToString()
                 ' This selects a row only if the stored approver name still matches an active
                 ' employer contact.
                 cmbContact.Value = ds.Tables(0).Rows(0).Item("LeaveApproveBy")
