@@ -40,13 +40,14 @@ Public Class frmPaymentTypeAddEdit
     End Function
 
     ''' <summary>
-    ''' Parses and re-emits with the invariant culture so the SQL literal always uses "." as decimal
-    ''' separator, e.g. "7.5" stays "7.5" whatever the Windows regional settings. Empty or
+    ''' Parses with the current culture, which the boxes are filled with, and re-emits with the
+    ''' invariant culture so the SQL literal always uses "." as decimal separator, e.g. "7,5" under
+    ''' comma regional settings becomes "7.5". Empty or
     ''' non-numeric text throws FormatException, which SaveData catches and reports.
     ''' </summary>
     Private Function SqlNumber(ByVal strValue As String) As String
 
-        Return Double.Parse(strValue, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
+        Return Double.Parse(strValue, Globalization.CultureInfo.CurrentCulture).ToString(Globalization.CultureInfo.InvariantCulture)
 
     End Function
 
@@ -55,12 +56,12 @@ Public Class frmPaymentTypeAddEdit
         Dim dblOthers As Double
         Dim strSQL As String
 
-        ' Text is converted to Double using the current culture, so a weekday Normal of "8" stores
-        ' 16 in PaymentTypeOthers. This sits outside the Try, so non-numeric text throws to the
-        ' ItemClick handler, which swallows it; the form stays open and shows no message.
-        dblOthers = 24 - txtNormal.Text
-
         Try
+
+            ' Text is converted to Double using the current culture, so a weekday Normal of "8"
+            ' stores 16 in PaymentTypeOthers. Non-numeric text throws to the Catch below, which
+            ' reports it; the form stays open.
+            dblOthers = 24 - txtNormal.Text
 
             ' lngID is set only by PopulateForm when the row is found, so it decides update versus
             ' insert, not gPaymentTypeID.
@@ -71,7 +72,7 @@ Public Class frmPaymentTypeAddEdit
                 ' must parse.
                 strSQL = "UPDATE tPaymentType SET PaymentTypeDescription = '" & SqlText(Me.txtDescription.Text) & "', " & _
                             "PaymentTypeMYOBPayroll = '" & SqlText(Me.txtMYOB.Text) & "', " & _
-                            "PaymentTypeOthers = " & dblOthers & ", " & _
+                            "PaymentTypeOthers = " & dblOthers.ToString(Globalization.CultureInfo.InvariantCulture) & ", " & _
                             "PaymentTypeNormalHours = '" & SqlText(Me.txtNormal.Text) & "', " & _
                             "PaymentTypeOneHalf = '" & SqlText(Me.txtHalf.Text) & "', " & _
                             "PaymentTypeTwo = '" & SqlText(Me.txtTwo.Text) & "', " & _
@@ -120,7 +121,7 @@ Public Class frmPaymentTypeAddEdit
                             "'" & SqlText(Me.txtHalf.Text) & "', " & _
                             "'" & SqlText(Me.txtTwo.Text) & "', " & _
                             "'" & SqlText(Me.txtMYOB.Text) & "', " & _
-                            "" & dblOthers & ", " & _
+                            "" & dblOthers.ToString(Globalization.CultureInfo.InvariantCulture) & ", " & _
                             "" & SqlNumber(Me.txtSatNormal.Text) & ", " & _
                             "" & SqlNumber(Me.txtSatOneHalf.Text) & ", " & _
                             "" & SqlNumber(Me.txtSatTwo.Text) & ", " & _
@@ -179,8 +180,8 @@ Public Class frmPaymentTypeAddEdit
                 lngID = gPaymentTypeID
                 Me.txtDescription.Text = dsData.Tables(0).Rows(0).Item("PaymentTypeDescription")
                 Me.txtMYOB.Text = dsData.Tables(0).Rows(0).Item("PaymentTypeMYOBPayroll")
-                ' These three columns have no null check. A null throws, the empty Catch ends
-                ' population, and the remaining boxes stay blank while lngID is already set.
+                ' These three columns have no null check. A null throws, and the Catch reports
+                ' it and closes the form so nothing is saved from a partly filled form.
                 Me.txtNormal.Text = dsData.Tables(0).Rows(0).Item("PaymentTypeNormalHours")
                 Me.txtHalf.Text = dsData.Tables(0).Rows(0).Item("PaymentTypeOneHalf")
                 Me.txtTwo.Text = dsData.Tables(0).Rows(0).Item("PaymentTypeTwo")
@@ -267,6 +268,9 @@ Public Class frmPaymentTypeAddEdit
             End If
 
         Catch ex As Exception
+
+            MessageBox.Show("frmPaymentTypeAddEdit (PopulateForm) - " & ex.Message)
+            Me.Close()
 
         End Try
 
