@@ -20,7 +20,7 @@ Public Class frmPaymenttypeView
 
     ''' <summary>
     ''' Reloads the grid from tPaymentType, ordered by description. Any exception is caught here, so
-    ''' a failed query leaves the grid showing its previous rows with no message.
+    ''' a failed query leaves the grid showing its previous rows and shows the error message.
     ''' </summary>
     Private Sub PopulateDataGrid()
         Try
@@ -56,7 +56,7 @@ Public Class frmPaymenttypeView
             dg.DataBind()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
 
@@ -124,19 +124,21 @@ Public Class frmPaymenttypeView
                     gPaymentTypeID = 0
                     frm = New frmPaymentTypeAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case "Edit"
                     ' With no active row, or a null ID, this line throws. The Catch then skips
                     ' both the dialog and the refresh.
                     gPaymentTypeID = CLng(dg.ActiveRow.Cells("PaymentTypeID").Value)
                     frm = New frmPaymentTypeAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case Else
             End Select
             ' ShowDialog is modal, so this runs after the dialog closes. It also runs for any
             ' other item key.
             PopulateDataGrid()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class
