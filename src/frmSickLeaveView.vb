@@ -53,7 +53,7 @@ Public Class frmSickLeaveView
             dg.DataSource = dsData
             dg.DataBind()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
 
@@ -133,12 +133,14 @@ Public Class frmSickLeaveView
                     ' True opens the dialog to approve; the Reject branch passes False.
                     frm = New frmLeaveAddEdit(True)
                     frm.ShowDialog()
+                    frm.Dispose()
 
                     gLeaveID = 0
                 Case "Reject"
                     gLeaveID = dg.ActiveRow.Cells.Item("LeaveID").Value
                     frm = New frmLeaveAddEdit(False)
                     frm.ShowDialog()
+                    frm.Dispose()
 
                     gLeaveID = 0
                 Case "Print"
