@@ -55,6 +55,7 @@ Public Class frmTimeSheetEnter
             dg.DataBind()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -107,6 +108,7 @@ Public Class frmTimeSheetEnter
 
             frmDialog = New frmTransactionUserAddEdit
             frmDialog.ShowDialog()
+            frmDialog.Dispose()
 
             ' Cleared once the dialog closes so the edited id does not linger after the edit.
             gTransactionID = 0
@@ -125,6 +127,7 @@ Public Class frmTimeSheetEnter
 
         frmDialog = New frmTransactionUserAddEdit
         frmDialog.ShowDialog()
+        frmDialog.Dispose()
 
         PopulateDataGrid(gContactID, dtDate.Value)
 
