@@ -137,7 +137,7 @@ Public Class frmTransactionAddEdit
 
             ' This joins the date part of dtDate with the time part of dtTime. For example,
             ' 19/05/2011 and 08:30:00 give 19/05/2011 08:30:00.
-            datetimeValue = Format$(Me.dtDate.Value, "dd/MM/yyyy") & " " & Format$(Me.dtTime.Value, "HH:mm:ss")
+            datetimeValue = CDate(Me.dtDate.Value).Date.Add(CDate(Me.dtTime.Value).TimeOfDay)
 
             ' A positive gTransactionID means an existing record is being edited. Otherwise a new
             ' row is inserted.
@@ -168,12 +168,15 @@ Public Class frmTransactionAddEdit
                     ' For a "Start Job" edit the total is the minutes from the new start to the
                     ' stored end, less the break. For example, 08:00 to 16:30 with a 30-minute
                     ' break gives 510 - 30 = 480.
-                    totalTime = DateDiff(DateInterval.Minute, datetimeValue, CDate(ds.Tables(0).Rows(0).Item("JobTimeSheetEnd"))) - ds.Tables(0).Rows(0).Item("JobTimeSheetBreak")
+                    Dim hasEnd As Boolean = ds.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(ds.Tables(0).Rows(0).Item("JobTimeSheetEnd"))
+                    If hasEnd Then
+                        totalTime = DateDiff(DateInterval.Minute, datetimeValue, CDate(ds.Tables(0).Rows(0).Item("JobTimeSheetEnd"))) - ds.Tables(0).Rows(0).Item("JobTimeSheetBreak")
+                    End If
 
                     sql = "UPDATE tJobTimeSheet SET JobTimeSheetStart = CONVERT(DATETIME, '" & _
                             Format$(datetimeValue, "yyyy-MM-dd HH:mm:ss") & "', 102) , " & _
-                            "JobTimeSheetComment = 'Job Entry Updated' , " & _
-                            "JobTimeSheetTotal = " & totalTime & " " & _
+                            "JobTimeSheetComment = 'Job Entry Updated' " & _
+                            If(hasEnd, ", JobTimeSheetTotal = " & totalTime & " ", "") & _
                             "WHERE (JobTimeSheetID = " & gJobTimeSheetID & ")"
                     nonquerySQL(sql)
 
