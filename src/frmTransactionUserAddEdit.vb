@@ -222,13 +222,10 @@ Public Class frmTransactionUserAddEdit
             Dim intTransStart As Long
             Dim intTransEnd As Long
 
-            Dim strTime As String
-
-            aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(dtTime.Value, "HH:mm:ss"))
+            aDateTimeIn = CDate(dtDate.Value).Date.Add(CDate(dtTime.Value).TimeOfDay)
 
             If gTransactionID > 0 Then
-                strTime = cmbHours.Value & ":" & cmbMinutes.Value
-                aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(CDate(strTime), "HH:mm:ss"))
+                aDateTimeIn = CDate(dtDate.Value).Date.AddHours(CInt(cmbHours.Value)).AddMinutes(CInt(cmbMinutes.Value))
 
                 If clsApplicationDatabaseFunctions.Execute("UPDATE tTransactions SET TransactionDateTime = @DateTime WHERE (TransactionID = @TransactionID)", _
                         clsApplicationDatabaseFunctions.Param("@DateTime", aDateTimeIn), clsApplicationDatabaseFunctions.Param("@TransactionID", gTransactionID)) = 1 Then
@@ -251,12 +248,10 @@ Public Class frmTransactionUserAddEdit
                         intTransEnd = clsAttend.TransactionTypeGetID("End Job")
                 End Select
 
-                strTime = cmbHours.Value & ":" & cmbMinutes.Value
-
-                ' CDate parses this text with the current culture, so the day-first dd/MM/yyyy
-                ' order must match it or day and month swap. For example, 08 and 30 on the chosen
+                ' The hours and minutes are added to the chosen date without parsing text, so hour
+                ' 24 becomes midnight of the next day. For example, 08 and 30 on the chosen
                 ' date give a start of 08:30:00.
-                aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(CDate(strTime), "HH:mm:ss"))
+                aDateTimeIn = CDate(dtDate.Value).Date.AddHours(CInt(cmbHours.Value)).AddMinutes(CInt(cmbMinutes.Value))
 
                 ' The event time is written as yyyy-MM-dd HH:mm:ss with style 102. TransactionDate
                 ' takes the moment of saving, and both rows are marked active and not imported.
@@ -271,9 +266,7 @@ Public Class frmTransactionUserAddEdit
                 If nonquerySQL(SQLquery) = 1 Then
 
 
-                    strTime = cmbHoursEnd.Value & ":" & cmbMinsEnd.Value
-
-                    aDateTimeIn = CDate(Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(CDate(strTime), "HH:mm:ss"))
+                    aDateTimeIn = CDate(dtDate.Value).Date.AddHours(CInt(cmbHoursEnd.Value)).AddMinutes(CInt(cmbMinsEnd.Value))
 
                     SQLquery = "INSERT INTO tTransactions (TransactionDateTime, TransactionTypeID, TransactionIsActive, TransactionDate, " & _
                                "TransactionComment, TransactionIsImported, ContactID) " & _
@@ -305,6 +298,7 @@ Public Class frmTransactionUserAddEdit
         gKeyBoardResult = ""
         Dim frmKey As New frmNumericKeyBoard
         frmKey.ShowDialog()
+        If gKeyBoardResult = "" Then Exit Sub
 
         If blnHours = True And blnMins = False And blnHoursEnd = False And blnMinsEnd = False Then
             ' Hours accept up to 24, the highest row in the hour combos.
