@@ -14,7 +14,7 @@ Public Class frmUserAddEdit
             Me.cmbPriviledge.DisplayMember = "PrivilegeDescription"
             Me.cmbPriviledge.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error - Privileges", MessageBoxButtons.OK)
         End Try
     End Sub
     Private Sub cmbPriviledge_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles cmbPriviledge.InitializeLayout
@@ -38,7 +38,7 @@ Public Class frmUserAddEdit
             Me.cmbContact.ValueMember = "ContactID"
             Me.cmbContact.DisplayMember = "Name"
             Me.cmbContact.DataBind()
-            Me.cmbContact.Rows(1).Activate()
+            Me.cmbContact.Rows(0).Activate()
 
         Catch ex As Exception
 
@@ -88,7 +88,7 @@ Public Class frmUserAddEdit
 
             Case 2
                 strSQL = "INSERT INTO xUsers (UserName, UserPassword, UserIsActive, PrivilegeID, ContactID) " & _
-                "VALUES ('" & Replace(Me.txtName.Text, "'", "''") & "', '" & Replace(Me.txtPassword.Text, "'", "''") & "', 1, " & Me.cmbPriviledge.Value & ", " & Me.cmbContact.Value & ")"
+                "VALUES ('" & Replace(Me.txtName.Text, "'", "''") & "', '" & Replace(Me.txtPassword.Text, "'", "''") & "', " & intIsActive & ", " & Me.cmbPriviledge.Value & ", " & Me.cmbContact.Value & ")"
 
                 mdlGeneralMethods.nonquerySQL(strSQL)
                 Me.Close()
@@ -119,7 +119,7 @@ Public Class frmUserAddEdit
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
     Private Function CheckIfConactAlreadyLink() As Long
@@ -199,7 +199,7 @@ Public Class frmUserAddEdit
                     Me.Close()
             End Select
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error - Save", MessageBoxButtons.OK)
         End Try
     End Sub
 
