@@ -46,6 +46,8 @@ Public Class frmUserInterface
 
                 If gKeyBoardResult = "92270088" Then
                     Application.Exit()
+                    Me.Close()
+                    Exit Sub
                 End If
 
                 gContact = CheckUserCredential(gKeyBoardResult)
