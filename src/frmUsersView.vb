@@ -45,7 +45,7 @@ Public Class frmUsersView
             dg.DataSource = ds
             dg.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Users", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -93,12 +93,14 @@ Public Class frmUsersView
                     gUserID = 0
                     frm = New frmUserAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case "Edit"
-                    ' With no active row this throws; the Catch below swallows it and the grid is
+                    ' With no active row this throws; the Catch below reports it and the grid is
                     ' not reloaded.
                     gUserID = dg.ActiveRow.Cells("UserID").Value
                     frm = New frmUserAddEdit
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case "Restrict"
                     gUserID = dg.ActiveRow.Cells("UserID").Value
                     If gUserID > 0 Then
@@ -113,7 +115,7 @@ Public Class frmUsersView
             PopulateDataGrid()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Users", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
