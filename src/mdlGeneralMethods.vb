@@ -82,8 +82,8 @@ Module mdlGeneralMethods
     Catch ex As SqlException
       Throw New Exception(ex.Message)   'throw the error in the form
     Finally
-      sqlDscmd.Dispose()
-      SQLConnection.Close()
+      If sqlDscmd IsNot Nothing Then sqlDscmd.Dispose()
+      If SQLConnection IsNot Nothing Then SQLConnection.Close()
     End Try
   End Function
 
@@ -93,8 +93,8 @@ Module mdlGeneralMethods
       strQuery = "SELECT TransactionTypeID FROM tTransactionTypes WHERE (TransactionTypeDescription = '" & strAction & "')"
       Dim dst As DataSet = returnSQLDataset(strQuery, "tTransactionTypes")
 
-      ' Zero matching rows and several matching rows both give 0. An exception also leaves the
-      ' function at its default of 0.
+      ' Zero matching rows and several matching rows both give 0. An exception is passed on to the
+      ' caller.
       If dst.Tables(0).Rows.Count = 1 Then
         Return CLng(dst.Tables(0).Rows(0).Item("TransactionTypeID"))
       Else
@@ -102,7 +102,7 @@ Module mdlGeneralMethods
       End If
 
     Catch ex As Exception
-
+      Throw
     End Try
   End Function
 
@@ -237,7 +237,7 @@ Module mdlGeneralMethods
       strQuery = "SELECT AnnouncementID, AnnouncementMessage, AnnouncementStartDate, AnnouncementEndDate, AnnouncementIsActive, AnnouncementIsComplete " & _
       "FROM tAnnouncements WHERE (AnnouncementStartDate <= CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd") & " 23:59:59', 102)) AND " & _
       "(AnnouncementEndDate > CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd") & " 00:00:00', 102)) AND " & _
-      "(AnnouncementIsActive = 1) AND (AnnouncementID > " & mdlStartUp.gMessageID & ") AND ((ContactID IS NULL) OR (ContactID = 0))"
+      "(AnnouncementIsActive = 1) AND (AnnouncementID > " & mdlStartUp.gMessageID & ") AND ((ContactID IS NULL) OR (ContactID = 0)) ORDER BY AnnouncementID"
       dst = returnSQLDataset(strQuery, "tAnnouncements")
 
       ' gMessageID holds the last announcement shown, and asking for a higher ID moves on to the
@@ -250,7 +250,7 @@ Module mdlGeneralMethods
         strQuery = "SELECT AnnouncementID, AnnouncementMessage, AnnouncementStartDate, AnnouncementEndDate, AnnouncementIsActive, AnnouncementIsComplete " & _
         "FROM tAnnouncements WHERE (AnnouncementStartDate <= CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd") & " 23:59:59', 102)) AND " & _
         "(AnnouncementEndDate > CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd") & " 00:00:00', 102)) AND " & _
-        "(AnnouncementIsActive = 1) AND ((ContactID IS NULL) OR (ContactID = 0))"
+        "(AnnouncementIsActive = 1) AND ((ContactID IS NULL) OR (ContactID = 0)) ORDER BY AnnouncementID"
         dst = returnSQLDataset(strQuery, "tAnnouncements")
 
         If dst.Tables(0).Rows.Count > 0 Then
@@ -328,12 +328,16 @@ Module mdlGeneralMethods
       ' Worked example with DayStart "23:59:59": dtStart is today 23:59:59, so dt is yesterday
       ' 23:59:59 plus one second, which is today 00:00:00.
       dt = dtStart.AddDays(-1).AddSeconds(1)
+      If dt.AddDays(1) <= Now Then
+        dt = dt.AddDays(1)
+        dtStart = dtStart.AddDays(1)
+      End If
 
-      ' The query window is the calendar day of Now. Job start and end rows are excluded, so only
+      ' The query window is the day-start period that contains Now. Job start and end rows are excluded, so only
       ' shift and break events remain, newest first, and row 0 is the latest.
       strQuery = "SELECT tTransactions.TransactionID, tTransactionTypes.TransactionTypeDescription, tTransactionTypes.TransactionTypeID, tTransactions.TransactionDate " & _
       "FROM tTransactionTypes INNER JOIN tTransactions ON tTransactionTypes.TransactionTypeID = tTransactions.TransactionTypeID " & _
-      "WHERE (tTransactions.ContactID = " & lngContactID & ") AND (tTransactionTypes.TransactionTypeIsActive = 1) AND (tTransactions.TransactionDate BETWEEN CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd 00:00:00") & "', 102) AND CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd 23:59:59") & "', 102)) AND (tTransactions.TransactionIsActive = 1) " & _
+      "WHERE (tTransactions.ContactID = " & lngContactID & ") AND (tTransactionTypes.TransactionTypeIsActive = 1) AND (tTransactions.TransactionDate BETWEEN CONVERT(DATETIME, '" & Format(dt, "yyyy-MM-dd HH:mm:ss") & "', 102) AND CONVERT(DATETIME, '" & Format(dtStart, "yyyy-MM-dd HH:mm:ss") & "', 102)) AND (tTransactions.TransactionIsActive = 1) " & _
       "AND (tTransactionTypes.TransactionTypeID <> " & lngStartJobTransID & ") AND (tTransactionTypes.TransactionTypeID <> " & lngEndJobTransID & ") ORDER BY tTransactions.TransactionDate DESC"
 
       dst = returnSQLDataset(strQuery, "tTransactions")
@@ -532,12 +536,12 @@ Module mdlGeneralMethods
     Try
       Dim strQuery = "SELECT tTransactions.TransactionID " & _
       "FROM tTransactions INNER JOIN tTransactionTypes ON tTransactions.TransactionTypeID = tTransactionTypes.TransactionTypeID WHERE (tTransactions.ContactID = " & lngContactID & ") " & _
-      "AND (tTransactionTypes.TransactionTypeDescription = 'Start Job') AND (tTransactions.TransactionIsActive = 1) ORDER BY tTransactions.TransactionDateTime"
+      "AND (tTransactionTypes.TransactionTypeDescription = 'Start Job') AND (tTransactions.TransactionIsActive = 1) ORDER BY tTransactions.TransactionDateTime DESC"
       Dim dst As DataSet = SQLHelper.ExecuteDataSet(gConnectionString, CommandType.Text, strQuery, Nothing)
 
       If dst.Tables(0).Rows.Count > 0 Then 'Job had started
 
-        ' Rows are ascending by time with no date filter, so row 0 is this contact's earliest
+        ' Rows are descending by time with no date filter, so row 0 is this contact's latest
         ' active Start Job on any day.
         lngTransactionID = CLng(dst.Tables(0).Rows(0).Item("TransactionID"))
         lngJobID = JobGetIDByTransactionID(lngTransactionID)
