@@ -132,12 +132,11 @@ Module mdlStartUpCheckFirstTimeRun
             ' blank. The caller then shows the failure title with no detail.
             If SqlContents.Length > 0 Then
                 'check for GO statement
-                SqlContents = SqlContents.Replace("GO", ControlChars.NewLine)
                 ' The script's preset file paths are swapped for the configured ones by exact,
                 ' case-sensitive match.
                 SqlContents = SqlContents.Replace(gStrPresetDBFilePath, gStrDBFilePath)
                 SqlContents = SqlContents.Replace(gStrPresetDBLogPath, gStrDBLogPath)
-                SQLHelper.ExecuteNonQuery(ConnectionString, CommandType.Text, SqlContents)
+                ExecuteSqlBatches(ConnectionString, SqlContents)
             Else
                 CreateDatabaseForSingle = False
                 Exit Function
@@ -183,8 +182,7 @@ Module mdlStartUpCheckFirstTimeRun
             SqlContents = GetFileContents(gStrCreateTableFilePath)
             If SqlContents.Length > 0 Then
                 'check for GO statement
-                SqlContents = SqlContents.Replace("GO", ControlChars.NewLine)
-                SQLHelper.ExecuteNonQuery(strConnectionString, CommandType.Text, SqlContents)
+                ExecuteSqlBatches(strConnectionString, SqlContents)
                 ' Set only after the script succeeds, so on failure the caller's value is
                 ' unchanged.
                 ConnectionString = strConnectionString
@@ -238,6 +236,19 @@ Module mdlStartUpCheckFirstTimeRun
         End Try
         Return strContents
     End Function
+
+    Private Sub ExecuteSqlBatches(ByVal strConnection As String, ByVal strScript As String)
+        Using objConnection As New SqlConnection(strConnection)
+            objConnection.Open()
+            For Each strBatch As String In Regex.Split(strScript, "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
+                If strBatch.Trim().Length > 0 Then
+                    Using objCommand As New SqlCommand(strBatch, objConnection)
+                        objCommand.ExecuteNonQuery()
+                    End Using
+                End If
+            Next
+        End Using
+    End Sub
 
 
 End Module
