@@ -464,14 +464,14 @@ Partial Public Class frmCompanyAddEdit
 
         ElseIf cmbType.Value > 0 Then
 
-            ' A new row is always written with CompanyIsActive = 1, whatever chkIsActive shows.
-            ' The trailing select scope_identity() runs in the same batch, so executescalarSQL
-            ' returns the identity this insert created.
+            ' A new row takes CompanyIsActive from chkIsActive, as the updates above do. The
+            ' trailing select scope_identity() runs in the same batch, so executescalarSQL returns
+            ' the identity this insert created.
             strSQL = "INSERT INTO xCompanies (CompanyCode, CompanyName, CompanyABN, CompanyDate, CompanyIsActive, CompanyNote, CompanyTypeID, CompanyWebsite) " & _
                                     "VALUES ('" & Replace(txtCode.Text, "'", "''") & "', " & _
                                              "'" & Replace(txtName.Text, "'", "''") & "', " & _
                                              "'" & "" & "', " & _
-                                             "CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), 1, " & _
+                                             "CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), " & intIsActive & ", " & _
                                              "'" & Replace(txtNote.Text, "'", "''") & "', " & _
                                              "" & CLng(cmbType.Value) & ", " & _
                                              "'" & Replace(txtWebSite.Text, "'", "''") & "')" & _
