@@ -228,8 +228,8 @@ Public Class frmContactAddEdit
         Dim lng As Long
 
         Try
-            sSQL = "SELECT ContactID FROM xContacts WHERE (ContactFirstName LIKE '" & SqlText(Me.txtFirstName.Text) & "') AND " & _
-                    "(ContactLastName LIKE '" & SqlText(Me.txtLastName.Text) & "') AND " & _
+            sSQL = "SELECT ContactID FROM xContacts WHERE (ContactFirstName = '" & SqlText(Me.txtFirstName.Text) & "') AND " & _
+                    "(ContactLastName = '" & SqlText(Me.txtLastName.Text) & "') AND " & _
                     "(CompanyID = " & gCompanyID & ")"
 
             ds = returnSQLDataset(sSQL, "xContacts", "")
