@@ -71,14 +71,17 @@ Public Class frmMYOBSendToView
                 Case "Send To"
                     Dim waitForm As New frmWait("")
                     waitForm.Show()
-                    Application.DoEvents()
-                    ' Read again rather than taken from the grid, so what is sent is what is
-                    ' pending now.
-                    ds = GetTimeSheetDataset()
-                    If ds.Tables(0).Rows.Count > 0 Then
-                        clsMyob.ImportTimeSheets(ds, strError)
-                    End If
-                    waitForm.Close()
+                    Try
+                        Application.DoEvents()
+                        ' Read again rather than taken from the grid, so what is sent is what is
+                        ' pending now.
+                        ds = GetTimeSheetDataset()
+                        If ds.Tables(0).Rows.Count > 0 Then
+                            clsMyob.ImportTimeSheets(ds, strError)
+                        End If
+                    Finally
+                        waitForm.Close()
+                    End Try
                     PopulateGrid()
 
                 Case "Close"
