@@ -59,8 +59,8 @@ Public Class MyobTests
     Private Function Lines() As List(Of String)
         Return Myob("SELECT * FROM Import_Timesheets").Rows.Cast(Of DataRow)() _
             .Where(Function(r) CStr(r("EmpCoLastName")).Contains(tag)) _
-            .Select(Function(r) String.Join("|", CStr(r("EmpCoLastName")).Trim(), CStr(r("EmpFirstName")).Trim(), _
-                     CStr(r("PayrollCategory")).Trim(), CStr(r("TimesheetDate")).Trim(), _
+            .Select(Function(r) String.Join("|", CStr(r("EmpCoLastName")).Trim(), CStr(r("EmpFirstName")), _
+                     CStr(r("PayrollCategory")), CStr(r("TimesheetDate")), _
                      CDbl(r("Units")).ToString("0.####", Globalization.CultureInfo.InvariantCulture))).ToList()
     End Function
 

@@ -238,7 +238,7 @@ Public Class ReportsTests
     Public Sub JobSummaryShowsJobsWithTheirTimeSheetsBeneathEditsPrintsAndExports()
         Dim d As New DateTime(2031, 7, 7)
         Dim sheet As Long = Job(Employee("Ann", "Sum"), d.AddHours(8), d.AddHours(17), 30, 510)
-        Job(Employee("Ben", "Sum"), d.AddHours(9), d.AddHours(10), 0, 60)
+        Dim benSheet As Long = Job(Employee("Ben", "Sum"), d.AddHours(9), d.AddHours(10), 0, 60)
         Dim code As String = "J" & tag & 2
 
         Dim frm = Open(Of frmByJobSummaryView)(main.mnuJobSummary)
@@ -272,6 +272,12 @@ Public Class ReportsTests
         Dim at As Integer = lines.FindIndex(Function(l) l.StartsWith("|" & code & "|"))
         Assert.That(lines.Skip(at).Take(3), [Is].EqualTo(
             {"|" & code & "|Job 2|07/07/2031 00:00:00|8:30", "|Name|Start|End|Daily Hrs", "|Sum" & tag & ", Ann|07/07/2031 08:00:00|07/07/2031 17:00:00|8:30"}))
+
+        ' A time sheet whose job has been made inactive still lets the active jobs load.
+        Db.Scalar("UPDATE tJobs SET JobIsActive = 0 WHERE JobID = (SELECT JobID FROM tJobTimeSheet WHERE JobTimeSheetID = @p0); SELECT 0", benSheet)
+        frm.btnSearch.PerformClick()
+        Dim jobs = CType(frm.dg.DataSource, DataSet).Tables(0)
+        Assert.That({jobs.Select("JobCode = '" & code & "'").Length, jobs.Select("JobCode = 'J" & tag & 4 & "'").Length}, [Is].EqualTo({1, 0}))
     End Sub
 
     <Test>
@@ -336,6 +342,7 @@ Public Class ReportsTests
         TimeSheet(ann, d.AddHours(-1), 999, 99, 99, 99, 99, 99)                      ' the day before: left out
         TimeSheet(ann, d.AddHours(6), 450, 30, 60, 0, 0, Nothing)                     ' day 1, no overtime
         TimeSheet(ann, d.AddDays(2).AddHours(6), 480, 45, 0, 30, 15, 20)              ' day 3
+        TimeSheet(ann, d.AddDays(2).AddHours(15), 60, 15, 30, 0, 0, Nothing)          ' day 3 again: added to the first
         TimeSheet(ann, d.AddDays(6).AddHours(23), 100, 0, 0, 0, 0, 10)               ' day 7, late
         TimeSheet(ann, d.AddDays(7).AddMinutes(30), 999, 99, 99, 99, 99, 99)         ' the day after: left out
 
@@ -345,10 +352,10 @@ Public Class ReportsTests
         frm.btnSearch.PerformClick()
         ' Days 1-7, then 1 half, 2 times, overtime, other, break and payable (normal + 1 half + overtime).
         Assert.That(Shown(frm.UltraGridExcelExporter1, frm.dg)(1), [Is].EqualTo(
-            tag & 1 & "|Pay" & tag & ", Ann|7:30|0:00|8:00|0:00|0:00|0:00|1:40|1:00|0:30|0:30|0:15|1:15|18:40"))
+            tag & 1 & "|Pay" & tag & ", Ann|7:30|0:00|9:00|0:00|0:00|0:00|1:40|1:30|0:30|0:30|0:15|1:30|20:10"))
         frm.chkViewHrMin.Checked = False
         Assert.That(Shown(frm.UltraGridExcelExporter1, frm.dg)(1), [Is].EqualTo(
-            tag & 1 & "|Pay" & tag & ", Ann|7.5|0|8|0|0|0|1.67|1|0.5|0.5|0.25|1.25|18.67"))
+            tag & 1 & "|Pay" & tag & ", Ann|7.5|0|9|0|0|0|1.67|1.5|0.5|0.5|0.25|1.5|20.17"))
     End Sub
 
     <Test>

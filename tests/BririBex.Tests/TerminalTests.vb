@@ -179,6 +179,7 @@ Public Class TerminalTests
                                             sheet.btnAdd.PerformClick()
                                             Pick(sheet, Function(r) CDate(r("TransactionDateTime")).Hour = 8)
                                             sheet.btnEdit.PerformClick()
+                                            sheet.btnAdd.PerformClick()
                                             sheet.Close()
                                         End Sub)
             drv.On("frmTransactionUserAddEdit", Sub(f)
@@ -202,6 +203,16 @@ Public Class TerminalTests
                                                     t.Close()
                                                 End Sub)
             drv.On("frmNumericKeyBoard", Sub(f) Press(f, "9"))
+            ' A shift that ends at midnight: hour 24 is the next day's 00:00.
+            drv.On("frmTransactionUserAddEdit", Sub(f)
+                                                    Dim t = CType(f, frmTransactionUserAddEdit)
+                                                    t.cmbAction.Value = "Shift"
+                                                    t.cmbHoursEnd.Focus()
+                                                    t.btnKeyboard.PerformClick()
+                                                    t.btnSave.PerformClick()
+                                                    t.Close()
+                                                End Sub)
+            drv.On("frmNumericKeyBoard", Sub(f) Press(f, "24"))
             Using frm As New frmTimeSheetEnter
                 frm.ShowDialog()
             End Using
@@ -214,8 +225,10 @@ Public Class TerminalTests
         Dim rows As DataTable = Db.Rows("SELECT t.TransactionDateTime, y.TransactionTypeDescription, t.TransactionComment, t.TransactionIsActive FROM tTransactions t " &
                                         "INNER JOIN tTransactionTypes y ON t.TransactionTypeID = y.TransactionTypeID WHERE t.ContactID = @p0 ORDER BY t.TransactionDateTime", emp.ID)
         Assert.That(rows.Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray), [Is].EqualTo({
+            New Object() {Today.AddHours(8), "Start Shift", "user insert", True},
             New Object() {Today.AddHours(9).AddMinutes(45), "Start Break", "user insert", True},
-            New Object() {Today.AddHours(13), "End Break", "user insert", True}}))
+            New Object() {Today.AddHours(13), "End Break", "user insert", True},
+            New Object() {Today.AddDays(1), "End Shift", "user insert", True}}))
     End Sub
 
     ''' <summary>Books leave on frmBookingLeave for the contact whose code was typed last.</summary>
