@@ -124,7 +124,7 @@ Module mdlStartUpCheckFirstTimeRun
         ' Starts True and is set False on every failure path.
         CreateDatabaseForSingle = True
         ' Connects to master because the target database does not exist yet.
-        Dim ConnectionString As String = "Data Source=" + Environment.MachineName + "\CYROFEN;Initial Catalog=master;Persist Security Info=True;User ID=sa;Password=<password>"
+        Dim ConnectionString As String = "Data Source=" + Environment.MachineName + "\CYROFEN;Initial Catalog=master;Persist Security Info=True;User ID=" + clsAppConfigSettings.ReadSetting("SingleDBLogin") + ";Password=" + clsAppConfigSettings.ReadSetting("SingleDBPassword")
         Dim SqlContents As String = ""
         Try
             SqlContents = GetFileContents(gStrCreateDBFilePath)
@@ -176,7 +176,7 @@ Module mdlStartUpCheckFirstTimeRun
         CreateTablesForSingle = True
         ' gStrDatabaseName must name the database the create script made, or the table script runs
         ' against a missing catalog.
-        Dim strConnectionString As String = "Data Source=" + Environment.MachineName + "\CYROFEN;Initial Catalog=" + gStrDatabaseName + ";Persist Security Info=True;User ID=sa;Password=<password>"
+        Dim strConnectionString As String = "Data Source=" + Environment.MachineName + "\CYROFEN;Initial Catalog=" + gStrDatabaseName + ";Persist Security Info=True;User ID=" + clsAppConfigSettings.ReadSetting("SingleDBLogin") + ";Password=" + clsAppConfigSettings.ReadSetting("SingleDBPassword")
         Dim SqlContents As String = ""
         Try
             SqlContents = GetFileContents(gStrCreateTableFilePath)
