@@ -304,10 +304,10 @@ Public Class clsApplicationDatabaseFunctions
         End Try
     End Function
 
-    ''' <summary>Adds an active timer; returns the rows written (1), 0 on failure.</summary>
-    Public Function DigitalOutputTimerInsert(ByVal lngDeviceID As Long, ByVal dtTime As DateTime, ByVal objDuration As Object) As Integer
-        Return Execute("INSERT INTO tTriggerTimer (TriggerID, TriggerTimerOnTime, TriggerTimerDuration, TriggerTimerIsActive) VALUES (@DeviceID, @OnTime, @Duration, 1)", _
-                       Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", CInt(objDuration)))
+    ''' <summary>Adds a timer; returns the rows written (1), 0 on failure.</summary>
+    Public Function DigitalOutputTimerInsert(ByVal lngDeviceID As Long, ByVal dtTime As DateTime, ByVal objDuration As Object, ByVal blnIsActive As Boolean) As Integer
+        Return Execute("INSERT INTO tTriggerTimer (TriggerID, TriggerTimerOnTime, TriggerTimerDuration, TriggerTimerIsActive) VALUES (@DeviceID, @OnTime, @Duration, @IsActive)", _
+                       Param("@DeviceID", lngDeviceID), Param("@OnTime", dtTime), Param("@Duration", CInt(objDuration)), Param("@IsActive", blnIsActive))
     End Function
 
     ''' <summary>Returns the rows written (1 when the timer exists), 0 on failure.</summary>

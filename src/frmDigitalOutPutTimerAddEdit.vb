@@ -93,7 +93,7 @@ Public Class frmDigitalOutPutTimerAddEdit
                             intValue = cls.DigitalOutputTimerUpdate(lngTimerID, lngDeviceID, dtTime.Value, txtDuration.Text, chkIsActive.Checked)
                         Else
                             ' Add New
-                            intValue = cls.DigitalOutputTimerInsert(lngDeviceID, dtTime.Value, txtDuration.Text)
+                            intValue = cls.DigitalOutputTimerInsert(lngDeviceID, dtTime.Value, txtDuration.Text, chkIsActive.Checked)
                         End If
 
                         ' The dialog closes only when the save call returns 1. Any other result

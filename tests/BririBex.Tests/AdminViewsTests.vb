@@ -417,6 +417,7 @@ Public Class AdminViewsTests
         Using drv As New FormDriver
             drv.On("frmDigitalOutPutTimerAddEdit", Sub(f)
                                                        CType(Find(f, "dtTime"), DateTimePicker).Value = New DateTime(2024, 1, 1, 7, 30, 0)
+                                                       CType(Find(f, "chkIsActive"), CheckBox).Checked = False
                                                        Find(f, "txtDuration").Text = "ten"
                                                        Item(f, "Save")
                                                        Find(f, "txtDuration").Text = "10"
@@ -424,6 +425,7 @@ Public Class AdminViewsTests
                                                    End Sub)
             drv.On("frmDigitalOutPutTimerAddEdit", Sub(f)
                                                        Assert.That(Find(f, "txtDuration").Text, [Is].EqualTo("10"))
+                                                       Assert.That(CType(Find(f, "chkIsActive"), CheckBox).Checked, [Is].False)
                                                        Find(f, "txtDuration").Text = "45"
                                                        Item(f, "Save")
                                                    End Sub)
