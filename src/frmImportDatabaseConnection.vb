@@ -332,7 +332,7 @@ Public Class frmImportDatabaseConnection
         Dim strSQLContacts As String
 
 
-        ' Any error ends the loop without a message. Rows inserted before the error stay in place.
+        ' Any error ends the loop with its message. Rows inserted before the error stay in place.
         Try
 
             strServerName = cmbServerNames.Text
@@ -403,7 +403,8 @@ Public Class frmImportDatabaseConnection
             End If
 
         Catch ex As Exception
-
+            lblMsgStatsus.Text = "Importing Contacts Failed ..."
+            MessageBox.Show(ex.Message, "Import Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -425,6 +426,7 @@ Public Class frmImportDatabaseConnection
         Dim strPassword As String
         Dim strSQLTransactions As String
         Dim a As Integer
+        Dim strError As String
 
 
         Try
@@ -463,25 +465,35 @@ Public Class frmImportDatabaseConnection
                         lTransTypeID = lBreakStartID
                     Case "Break End"
                         lTransTypeID = lBreakEndID
+                    Case Else
+                        lTransTypeID = 0
                 End Select
                 strNotes = "Data was imported from older version"
 
                 ' TransactionCode is matched against contact codes, so contacts have to be
-                ' imported first. Rows with no matching contact are skipped without any message.
+                ' imported first. Rows with no matching contact, or with an action other than the
+                ' four above, are skipped without any message.
                 lSecurityLogin = objAppDb.ContactsGetIDByCode(dsTransactions.Tables(0).Rows(a).Item("TransactionCode"), clsApplicationDatabaseFunctions.CompanyType.Employer)
 
 
-                If lSecurityLogin > 0 Then
-                    objNew.TransactionsInsert(dtDateTime, lTransTypeID, strNotes, lSecurityLogin)
+                If lSecurityLogin > 0 And lTransTypeID > 0 Then
+                    If objNew.TransactionsInsert(dtDateTime, lTransTypeID, strNotes, lSecurityLogin) = 0 Then
+                        strError = "Import with errors"
+                    End If
                 End If
 
                 Application.DoEvents()
                 ProgressBar1.PerformStep()
                 Application.DoEvents()
             Next
-            lblMsgStatsus.Text = "Importing Transactions Successful ..."
+            If Not String.IsNullOrEmpty(strError) Then
+                MessageBox.Show(strError, "Import Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                lblMsgStatsus.Text = "Importing Transactions Successful ..."
+            End If
         Catch ex As Exception
-
+            lblMsgStatsus.Text = "Importing Transactions Failed ..."
+            MessageBox.Show(ex.Message, "Import Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

@@ -6,7 +6,7 @@ Imports System.IO
 ''' the SQL Server stand-in; the import window lists the servers the SQL Browser reports and the
 ''' chosen server's databases, tests and saves the connection, refuses to import contacts while
 ''' there is no employer company, then imports the active users as employees (once only) and their
-''' shift and break transactions.
+''' shift and break transactions, skipping actions it has no type for.
 ''' </summary>
 <TestFixture>
 Public Class ImportOldVersionTests
@@ -68,9 +68,16 @@ Public Class ImportOldVersionTests
                 Dim databases As List(Of String) = frm.cmbDatabaseNames.Items.Cast(Of Object)().Select(Function(o) o.ToString()).ToList()
                 Assert.That(databases, Has.Member(OldDatabase).And.Member(program.InitialCatalog), String.Join(" | ", drv.Messages))
                 Assert.That(databases, Has.No.Member("master"))
-                frm.cmbDatabaseNames.SelectedItem = OldDatabase
                 frm.txtLogin.Text = program.UserID
                 frm.txtPassword.Text = program.Password
+                ' The program's own database holds no older-version tables: both imports say so.
+                frm.cmbDatabaseNames.SelectedItem = program.InitialCatalog
+                frm.btnImportContacts.PerformClick()
+                Assert.That(frm.lblMsgStatsus.Text, Iz.EqualTo("Importing Contacts Failed ..."))
+                frm.btnImportTransactions.PerformClick()
+                Assert.That(frm.lblMsgStatsus.Text, Iz.EqualTo("Importing Transactions Failed ..."))
+                Assert.That(drv.Messages.Where(Function(m) m.Contains("Users") Or m.Contains("Transactions")).Count(), Iz.EqualTo(2))
+                frm.cmbDatabaseNames.SelectedItem = OldDatabase
 
                 frm.btnTestConnection.PerformClick()
                 Assert.That(drv.Messages.LastOrDefault(), Iz.EqualTo("Connection - successful..."))

@@ -29,6 +29,7 @@ INSERT INTO Actions (ActionID, ActionDescription) VALUES (1, 'Shift Start');
 INSERT INTO Actions (ActionID, ActionDescription) VALUES (2, 'Shift End');
 INSERT INTO Actions (ActionID, ActionDescription) VALUES (3, 'Break Start');
 INSERT INTO Actions (ActionID, ActionDescription) VALUES (4, 'Break End');
+INSERT INTO Actions (ActionID, ActionDescription) VALUES (5, 'Job Start');
 
 INSERT INTO Users (UserCode, UserLastName, UserFirstName, UserPosition, UserStatus, ContractTypeID) VALUES ('880101', 'Hartley', 'Joan', 'Fitter', '1', 1);
 INSERT INTO Users (UserCode, UserLastName, UserFirstName, UserPosition, UserStatus, ContractTypeID) VALUES ('880102', 'Okafor', 'Ben', 'Welder', '1', 2);
@@ -36,6 +37,7 @@ INSERT INTO Users (UserCode, UserLastName, UserFirstName, UserPosition, UserStat
 
 INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880101', '2024-03-04T07:58:00', 1);
 INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880101', '2024-03-04T12:01:00', 3);
+INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880101', '2024-03-04T12:10:00', 5);
 INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880101', '2024-03-04T12:31:00', 4);
 INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880101', '2024-03-04T16:30:00', 2);
 INSERT INTO Transactions (TransactionCode, TransactionDate, ActionID) VALUES ('880102', '2024-03-04T09:00:00', 1);
