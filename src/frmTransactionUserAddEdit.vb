@@ -257,26 +257,19 @@ Public Class frmTransactionUserAddEdit
                 ' takes the moment of saving, and both rows are marked active and not imported.
                 SQLquery = "INSERT INTO tTransactions (TransactionDateTime, TransactionTypeID, TransactionIsActive, TransactionDate, " & _
                            "TransactionComment, TransactionIsImported, ContactID) " & _
-                           "VALUES (CONVERT(DATETIME, '" & Format(aDateTimeIn, "yyyy-MM-dd HH:mm:ss") & "', 102), " & intTransStart & ", 1, CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), " & _
-                                   "'user insert', 0, " & gContactID & ")"
+                           "SELECT CONVERT(DATETIME, '" & Format(aDateTimeIn, "yyyy-MM-dd HH:mm:ss") & "', 102), " & intTransStart & ", 1, CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), " & _
+                                   "'user insert', 0, " & gContactID & " "
 
-                ' The end row is inserted only if the start insert reports exactly one affected
-                ' row, and the form closes only if both do. The two inserts are separate
-                ' statements, so a failed second insert leaves the start row in place.
-                If nonquerySQL(SQLquery) = 1 Then
+                ' The start and end rows go in as one statement, so either both are written or
+                ' neither is, and the form closes only if both are.
+                aDateTimeIn = CDate(dtDate.Value).Date.AddHours(CInt(cmbHoursEnd.Value)).AddMinutes(CInt(cmbMinsEnd.Value))
 
+                SQLquery &= "UNION ALL " & _
+                            "SELECT CONVERT(DATETIME, '" & Format(aDateTimeIn, "yyyy-MM-dd HH:mm:ss") & "', 102), " & intTransEnd & ", 1, CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), " & _
+                                    "'user insert', 0, " & gContactID
 
-                    aDateTimeIn = CDate(dtDate.Value).Date.AddHours(CInt(cmbHoursEnd.Value)).AddMinutes(CInt(cmbMinsEnd.Value))
-
-                    SQLquery = "INSERT INTO tTransactions (TransactionDateTime, TransactionTypeID, TransactionIsActive, TransactionDate, " & _
-                               "TransactionComment, TransactionIsImported, ContactID) " & _
-                               "VALUES (CONVERT(DATETIME, '" & Format(aDateTimeIn, "yyyy-MM-dd HH:mm:ss") & "', 102), " & intTransEnd & ", 1, CONVERT(DATETIME, '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', 102), " & _
-                                       "'user insert', 0, " & gContactID & ")"
-
-                    If nonquerySQL(SQLquery) = 1 Then
-                        Me.Close()
-                    End If
-
+                If nonquerySQL(SQLquery) = 2 Then
+                    Me.Close()
                 End If
             End If
 
