@@ -155,7 +155,7 @@ Public Class frmContactAddEdit
                         "SalutationID, CompanyID, DepartmentID, ContactEmployeeCode, ContactEmployeeNumber) VALUES ('" & SqlText(Me.txtCode.Text) & "', " & _
                         "'', '" & SqlText(Me.txtFirstName.Text) & "', '" & SqlText(Me.txtLastName.Text) & "', '', '" & SqlText(Me.txtPhone.Text) & "', '', '" & _
                         SqlText(Me.txtMobile.Text) & "', '" & SqlText(Me.txtFax.Text) & "', " & _
-                        "'" & SqlText(Me.txtEmail.Text) & "', '" & SqlText(Me.txtNote.Text) & "', 1, " & Me.cmbSalute.Value & ", " & _
+                        "'" & SqlText(Me.txtEmail.Text) & "', '" & SqlText(Me.txtNote.Text) & "', " & intIsActive & ", " & Me.cmbSalute.Value & ", " & _
                         gCompanyID & ", " & Me.cmbDepartment.Value & ", '" & SqlText(Me.txtEmpCode.Text) & "', '" & SqlText(Me.txtEmpNumber.Text) & "') " & ";" & _
                         "select scope_identity()"
                 Else
@@ -164,7 +164,7 @@ Public Class frmContactAddEdit
                         "SalutationID, CompanyID, DepartmentID, PaymentTypeID, ContactEmployeeCode, ContactEmployeeNumber) VALUES ('" & SqlText(Me.txtCode.Text) & "', " & _
                         "'', '" & SqlText(Me.txtFirstName.Text) & "', '" & SqlText(Me.txtLastName.Text) & "', '', '" & SqlText(Me.txtPhone.Text) & "', '', '" & _
                         SqlText(Me.txtMobile.Text) & "', '" & SqlText(Me.txtFax.Text) & "', " & _
-                        "'" & SqlText(Me.txtEmail.Text) & "', '" & SqlText(Me.txtNote.Text) & "', 1, " & Me.cmbSalute.Value & ", " & _
+                        "'" & SqlText(Me.txtEmail.Text) & "', '" & SqlText(Me.txtNote.Text) & "', " & intIsActive & ", " & Me.cmbSalute.Value & ", " & _
                         gCompanyID & ", " & Me.cmbDepartment.Value & ", " & Me.cmbPaymentType.Value & ", '" & SqlText(Me.txtEmpCode.Text) & "', '" & SqlText(Me.txtEmpNumber.Text) & "') " & ";" & _
                         "select scope_identity()"
                 End If

@@ -246,6 +246,7 @@ Public Class AdminViewsTests
                                                 Find(f, "txtCode").Text = "K" & tag
                                                 Find(f, "txtFirstName").Text = "Bob"
                                                 Find(f, "txtLastName").Text = "Ray"
+                                                CType(Find(f, "chkIsActive"), CheckBox).Checked = False
                                                 CType(Find(f, "cmbDepartment"), UltraCombo).Value = adf.DepartmentGetID("Default")
                                                 Item(f, "Save")
                                                 If f.Visible Then f.Close()
@@ -254,8 +255,8 @@ Public Class AdminViewsTests
                 Assert.That(drv.Messages, [Is].EqualTo(If(companyID = first, {"Contact code entered already exists. Select new code."}, New String() {})))
             End Using
         Next
-        Assert.That(Lines(Db.Rows("SELECT CompanyID, ContactFirstName FROM xContacts WHERE ContactCode = @p0 ORDER BY ContactID", "K" & tag)), _
-                    [Is].EqualTo({first & "|Ann", other & "|Bob"}))
+        Assert.That(Lines(Db.Rows("SELECT CompanyID, ContactFirstName, ContactIsActive FROM xContacts WHERE ContactCode = @p0 ORDER BY ContactID", "K" & tag)), _
+                    [Is].EqualTo({first & "|Ann|True", other & "|Bob|False"}))
     End Sub
 
 #End Region
